@@ -1,0 +1,51 @@
+Partial Class frmMTPAD_GEN2
+    Inherits MaterialSkin.Controls.MaterialForm
+
+    Friend WithEvents btnUpdate As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnConnectToDevice As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnSendConfig As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents ButtonLoadFromDevice As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnDefaultOSDP As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents ButtonWriteSerialNumber As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnLoadTemplate As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents ButtonTemplateNew As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents ButtonDeleteTemplate As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnSaveTemplate As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents ButtonChangePassword As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents ButtonCreateSnFile As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents ButtonSendResetKey As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnDeleteSavedEncryption As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnSaveNewEncryptionParameters As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnExportEncryption As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnImportEncryption As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnSetWiegandDefaults As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents btnSetWS4Defaults As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents TabDeviceConfiguration As MaterialSkin.Controls.MaterialTabControl
+    Friend WithEvents ProgressBarConnect As MaterialSkin.Controls.MaterialProgressBar
+    Friend WithEvents ProgressBar1 As MaterialSkin.Controls.MaterialProgressBar
+    Friend WithEvents CheckBacklight As MaterialSkin.Controls.MaterialCheckbox
+    Friend WithEvents CheckBoxBuzzer As MaterialSkin.Controls.MaterialCheckbox
+    Friend WithEvents checkSCBK_D_AlwaysValid As MaterialSkin.Controls.MaterialCheckbox
+    Friend WithEvents CheckMifare7to4 As MaterialSkin.Controls.MaterialCheckbox
+    Friend WithEvents CheckMifareEncryptionEnable As MaterialSkin.Controls.MaterialCheckbox
+    Friend WithEvents SliderBuzzer As MaterialSkin.Controls.MaterialSlider
+    Friend WithEvents MaterialTabSelector1 As MaterialSkin.Controls.MaterialTabSelector
+    Friend WithEvents MaterialButton1 As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents TrackBarGreen As MaterialSkin.Controls.MaterialSlider
+    Friend WithEvents TrackBarRed As MaterialSkin.Controls.MaterialSlider
+    Friend WithEvents tlpGreen As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpRed As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpBackcolor As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TabAlvinex As TabPage
+    Friend WithEvents tlpAlvinexConfiguration As TableLayoutPanel
+    Friend WithEvents cboAlvinexDataLength As ComboBox
+    Friend WithEvents lblAlvinexDataFormat As Label
+    Friend WithEvents lblAlvinexDataLength As Label
+    Friend WithEvents lblAlvinexDataOffset As Label
+    Friend WithEvents flpAlvinexDataFormat As FlowLayoutPanel
+    Friend WithEvents rbAlvinexDataFormatHex As RadioButton
+    Friend WithEvents rbAlvinexDataFormatBCD As RadioButton
+    Friend WithEvents cboAlvinexDataOffset As ComboBox
+    Friend WithEvents btnAlvinexConfigure As MaterialSkin.Controls.MaterialButton
+End Class

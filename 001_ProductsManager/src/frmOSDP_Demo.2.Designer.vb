@@ -1,0 +1,66 @@
+Partial Class frmOSDP_Demo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents tabConfiguration As TabPage
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents comboPorts As ComboBox
+    Friend WithEvents comboFirmware As ComboBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
+    Friend WithEvents btnUpdate As Button
+    Friend WithEvents ProgressBar1 As ProgressBar
+    Friend WithEvents lblCounter As Label
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents tmrFirmwareUpdate As Timer
+    Friend WithEvents comPort As IO.Ports.SerialPort
+    Friend WithEvents TableLayoutPanel3 As TableLayoutPanel
+    Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel
+    Friend WithEvents btnConnectToDevice As Button
+    Friend WithEvents TabControlConfiguration As TabControl
+    Friend WithEvents TabageBasic As TabPage
+    Friend WithEvents TableLayoutPanel4 As TableLayoutPanel
+    Friend WithEvents TabPageOSDP As TabPage
+    Friend WithEvents TabPageWiegand As TabPage
+    Friend WithEvents Label4 As Label
+    Friend WithEvents ComboBoxMode As ComboBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents CheckBox125KHz As CheckBox
+    Friend WithEvents CheckBoxMifare As CheckBox
+    Friend WithEvents FlowLayoutPanel125KHz As FlowLayoutPanel
+    Friend WithEvents RadioButtonEM As RadioButton
+    Friend WithEvents RadioButtonHID As RadioButton
+    Friend WithEvents TableLayoutPanel5 As TableLayoutPanel
+    Friend WithEvents Label8 As Label
+    Friend WithEvents ComboBoxOSDPSpeed As ComboBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents TableLayoutPanel6 As TableLayoutPanel
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents TabPageWS As TabPage
+    Friend WithEvents Label10 As Label
+    Friend WithEvents FlowLayoutPanel3 As FlowLayoutPanel
+    Friend WithEvents ComboBoxTemplates As ComboBox
+    Friend WithEvents btnLoadTemplate As Button
+    Friend WithEvents ComboBoxWiegandMode As ComboBox
+    Friend WithEvents ComboBoxPINWiegand As ComboBox
+    Friend WithEvents TrackBarGreen As TrackBar
+    Friend WithEvents TrackBarRed As TrackBar
+    Friend WithEvents ComboBoxRedLevel As ComboBox
+    Friend WithEvents ComboBoxGreenLevel As ComboBox
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Label24 As Label
+    Friend WithEvents CheckBoxBuzzer As CheckBox
+    Friend WithEvents ComboBoxPINLength As ComboBox
+    Friend WithEvents ComboBoxOSDPAddress As ComboBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents FlowLayoutPanelCardOutput As FlowLayoutPanel
+    Friend WithEvents LabelParity1 As Label
+
+End Class
