@@ -35,11 +35,11 @@ Public Class PROX_USB_XS
     ''' </summary>
     Friend USBComPort As String = ""
     Private comPort As SerialPort
-    Private frmPM As frmMain
+    Private frmPM As frmMTPAD_GEN2
     Private disposedValue As Boolean
 #End Region
 
-    Public Sub New(ByRef frmX As frmMain)
+    Public Sub New(ByRef frmX As frmMTPAD_GEN2)
         frmPM = frmX
         comPort = New SerialPort With {
             .BaudRate = 115200,

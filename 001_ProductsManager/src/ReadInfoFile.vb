@@ -7,6 +7,16 @@ Module ReadInfoFile
             Dim myFileLines() As String = IO.File.ReadAllLines(My.Application.Info.DirectoryPath & "\info.txt")
             Dim indexStart As Integer = Array.FindIndex(myFileLines, Function(x) x = "<Software>")
             OEM.SoftwareName = myFileLines(indexStart + 1)
+            indexStart = Array.FindIndex(myFileLines, Function(x) x = "<Company>")
+            OEM.Company = myFileLines(indexStart + 1)
+            indexStart = Array.FindIndex(myFileLines, Function(x) x = "<Company web>")
+            OEM.CompanyWeb = myFileLines(indexStart + 1)
+            indexStart = Array.FindIndex(myFileLines, Function(x) x = "<Update URL>")
+            OEM.UpdateURL = myFileLines(indexStart + 1)
+            indexStart = Array.FindIndex(myFileLines, Function(x) x = "<Download folder>")
+            OEM.DownloadFolder = myFileLines(indexStart + 1)
+            indexStart = Array.FindIndex(myFileLines, Function(x) x = "<Production>")
+            OEM.Production = CBool(myFileLines(indexStart + 1))
 
             Dim myList() As String
             Dim counterStart As Integer = Array.FindIndex(myFileLines, Function(x) x = "<Mifare modes>") + 1
@@ -48,6 +58,14 @@ Module ReadInfoFile
                     Credentials.Add(myFileLines(counter))
                 Next
             End If
+
+            OEM.USBReaders = New List(Of KeyValuePair(Of Integer, String))
+            counterStart = Array.FindIndex(myFileLines, Function(x) x = "<USB Readers>") + 1
+            counterEnd = Array.FindIndex(myFileLines, Function(x) x = "<End USB Readers>") - 1
+            For counter = counterStart To counterEnd
+                myList = Split(myFileLines(counter), "|")
+                OEM.USBReaders.Add(New KeyValuePair(Of Integer, String)(CInt(myList(0)), myList(1)))
+            Next
 
         Catch ex As Exception
             ' Entries added before a failure stay in their lists.

@@ -9,7 +9,7 @@ Public Class frmAbout
         Me.Text = String.Format("About {0}", OEM.SoftwareName)
         ' AppLogo.png must sit beside the executable, or Image.FromFile throws and the form cannot
         ' open.
-        PictureSoftwareLogo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\AppLogo.png")
+        PictureSoftwareLogo.BackgroundImage = Image.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, "AppLogo.png"))
 
         lblVersion.Text = My.Application.Info.Version.ToString
         lblCompany.Text = OEM.Company

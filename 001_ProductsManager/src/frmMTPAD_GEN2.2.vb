@@ -4,7 +4,7 @@ Partial Public Class frmMTPAD_GEN2
     ''' <summary>
     ''' The byte is the Wiegand bit length shown in the key; "Auto" is stored as 0.
     ''' </summary>
-    Private CardWiegandList As New List(Of KeyValuePair(Of String, Byte))({
+    Friend CardWiegandList As New List(Of KeyValuePair(Of String, Byte))({
         New KeyValuePair(Of String, Byte)("24", 24),
         New KeyValuePair(Of String, Byte)("26", 26),
         New KeyValuePair(Of String, Byte)("30", 30),
@@ -38,7 +38,7 @@ Partial Public Class frmMTPAD_GEN2
 
     Private lastConnectionError As Integer = 0
 
-    Private TxAmp As New List(Of KeyValuePair(Of String, Byte))({
+    Friend TxAmp As New List(Of KeyValuePair(Of String, Byte))({
         New KeyValuePair(Of String, Byte)("4.90", 0),
         New KeyValuePair(Of String, Byte)("4.75", 1),
         New KeyValuePair(Of String, Byte)("4.50", 2),
@@ -48,7 +48,7 @@ Partial Public Class frmMTPAD_GEN2
     ''' Display keys fall as the byte codes rise from 0 to 31, so a list position is not the
     ''' displayed number.
     ''' </summary>
-    Private TxResidualCarrier As New List(Of KeyValuePair(Of String, Byte))({
+    Friend TxResidualCarrier As New List(Of KeyValuePair(Of String, Byte))({
         New KeyValuePair(Of String, Byte)("99", 0),
         New KeyValuePair(Of String, Byte)("98", 1),
         New KeyValuePair(Of String, Byte)("96", 2),
@@ -82,17 +82,42 @@ Partial Public Class frmMTPAD_GEN2
         New KeyValuePair(Of String, Byte)("30", 30),
         New KeyValuePair(Of String, Byte)("25", 31)})
 
-    Private RxGain As New List(Of KeyValuePair(Of String, Byte))({
+    Friend RxGain As New List(Of KeyValuePair(Of String, Byte))({
         New KeyValuePair(Of String, Byte)("30", 0),
         New KeyValuePair(Of String, Byte)("40", 1),
         New KeyValuePair(Of String, Byte)("50", 2),
         New KeyValuePair(Of String, Byte)("60", 3)})
 
-    Private RxCutoffFreq As New List(Of KeyValuePair(Of String, Byte))({
+    Friend RxCutoffFreq As New List(Of KeyValuePair(Of String, Byte))({
         New KeyValuePair(Of String, Byte)("40", 0),
         New KeyValuePair(Of String, Byte)("80", 1),
         New KeyValuePair(Of String, Byte)("160", 2),
         New KeyValuePair(Of String, Byte)("270", 3)})
+
+    ''' <summary>
+    ''' Read by frmShowSettings. Those of this product hold a combo's items with the item index
+    ''' as the byte, since makeSettingsArray stores SelectedIndex; they are filled in New. The
+    ''' others stay empty, as this product has no such values.
+    ''' </summary>
+    Friend Reader13MHzCard As New List(Of KeyValuePair(Of String, Byte))
+    Friend Reader125KHzCard As New List(Of KeyValuePair(Of String, Byte))
+    Friend EMFrequency As New List(Of KeyValuePair(Of String, Byte))
+    Friend OSDPSpeeds As New List(Of KeyValuePair(Of String, Byte))
+    Friend OSDPAddresses As New List(Of KeyValuePair(Of String, Byte))
+    Friend RS485BaudRates As New List(Of KeyValuePair(Of String, Byte))
+    Friend BLEPowersBitwards As New List(Of KeyValuePair(Of String, Byte))
+    Friend BLEPowersXPR As New List(Of KeyValuePair(Of String, Byte))
+    Friend BarcodeSymbology As New List(Of KeyValuePair(Of String, Byte))
+    Friend QRModes As New List(Of KeyValuePair(Of String, Byte))
+    Friend PINSiteCodesSize As New List(Of KeyValuePair(Of String, Byte))
+    Friend QRWiegandList As New List(Of KeyValuePair(Of String, Byte))
+
+    ''' <summary>
+    ''' Each item's text paired with its index.
+    ''' </summary>
+    Private Function ComboItemsList(combo As ComboBox) As IEnumerable(Of KeyValuePair(Of String, Byte))
+        Return combo.Items.Cast(Of Object).Select(Function(item, index) New KeyValuePair(Of String, Byte)(item.ToString, CByte(index)))
+    End Function
 
     Private USBReader As New DesktopReaderNoBio.Reader
     Private systemIdentifier As String = "4E5E5020E16A751A"
@@ -235,6 +260,13 @@ Partial Public Class frmMTPAD_GEN2
         For i = 0 To 126
             ComboBoxOSDPAddress.Items.Add(i)
         Next
+
+        Reader13MHzCard.AddRange(ComboItemsList(ComboBoxMifare))
+        Reader125KHzCard.AddRange(ComboItemsList(ComboBox125KHz))
+        EMFrequency.AddRange(ComboItemsList(ComboBoxEM400))
+        OSDPSpeeds.AddRange(ComboItemsList(ComboBoxOSDPSpeed))
+        OSDPAddresses.AddRange(ComboItemsList(ComboBoxOSDPAddress))
+        RS485BaudRates.AddRange(ComboItemsList(ComboBaudRate))
 
         If Not Options.Contains("OSDP") Then
             btnDefaultOSDP.Visible = False

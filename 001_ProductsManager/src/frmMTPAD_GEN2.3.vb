@@ -73,9 +73,30 @@ Partial Public Class frmMTPAD_GEN2
 
                 End Try
             Next
+            foundPorts = listcomp
             BeginInvoke(New Action(AddressOf display))
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The ports that displayports found last; display puts them into comboPorts.
+    ''' </summary>
+    Private foundPorts As New List(Of String)
+
+    ''' <summary>
+    ''' Runs on the UI thread. The selected port stays selected while it is still listed; otherwise
+    ''' the first port, if any, is selected.
+    ''' </summary>
+    Sub display()
+        Dim selectedPort As String = comboPorts.Text
+        comboPorts.Items.Clear()
+        comboPorts.Items.AddRange(foundPorts.ToArray)
+        If comboPorts.Items.Contains(selectedPort) Then
+            comboPorts.SelectedItem = selectedPort
+        ElseIf comboPorts.Items.Count > 0 Then
+            comboPorts.SelectedIndex = 0
+        End If
     End Sub
 
     Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btnUpdate.Click

@@ -11,7 +11,7 @@ Partial Public Class frmMTPAD_GEN2
 
     Private Sub btnCreateConfigCard_Click(sender As Object, e As EventArgs) Handles btnCreateConfigCard.Click
         Try
-            Dim dlg = New ChangePasswordGen2Card
+            Dim dlg = New frmChangePasswordGen2Card
             dlg.ShowDialog(Me)
 
             If DialogResult.OK <> dlg.DialogResult Then

@@ -6,7 +6,7 @@ Partial Public Class frmMTPAD_GEN2
 
 #Region " ENUMs Constants Protocols "
 
-    Enum InterfaceModes As Byte
+    Enum ModesCode As Byte
         OSDP
         WS4
         Wiegand
@@ -15,6 +15,16 @@ Partial Public Class frmMTPAD_GEN2
         Standard
         EWS_PIN_Or_Card
         EWS_PIN_And_Card
+    End Enum
+    Enum Commands As Byte
+        Enter_Bootloader = &H1
+        Flash_Write = &H2
+        FirmwareUpdate = &H3
+        Alvinex_Config_Write = &H22
+    End Enum
+    Enum Answers As Byte
+        Success = &H81
+        Ack = &H82
     End Enum
 
     Structure Protocol

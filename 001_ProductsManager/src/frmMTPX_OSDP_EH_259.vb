@@ -78,7 +78,7 @@ Public Class frmMTPX_OSDP_EH_259
     ''' <summary>
     ''' Index 1 selects "132.23 (EM4100 default)" and index 2 selects "129.00 (HID Default)".
     ''' </summary>
-    Private Sub ComboBox125KHz_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox125KHz_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox125KHz.SelectedIndexChanged
         Select Case ComboBox125KHz.SelectedIndex
             Case 0
                 ComboBoxEM400.Enabled = False
@@ -96,7 +96,7 @@ Public Class frmMTPX_OSDP_EH_259
     ''' only hex digits. Backspace (8) and Ctrl+C (3) always pass. The position comes from
     ''' TextLength, not the caret.
     ''' </summary>
-    Private Sub txtVendorID_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtVendorID_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtVendorID.KeyPress
         Dim KeyAscii As Integer = AscW(e.KeyChar)
         Select Case txtVendorID.TextLength
             Case 2, 5

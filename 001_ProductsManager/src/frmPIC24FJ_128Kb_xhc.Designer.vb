@@ -141,7 +141,7 @@ Partial Class frmPIC24FJ_128Kb_xhc
         Me.btnUpdate.Name = "btnUpdate"
         Me.btnUpdate.Size = New System.Drawing.Size(54, 28)
         Me.btnUpdate.TabIndex = 4
-        Me.btnUpdate.Text = "Update"
+        Me.btnUpdate.Text = "Update firmware"
         Me.btnUpdate.UseVisualStyleBackColor = True
         '
         'ProgressBar1

@@ -41,7 +41,7 @@ Public Class frmPIC24FJ_128Kb_xhc
         Const SaveConfig As Byte = 4
 
     End Structure
-    Private Sub btnUpdate_Click(sender As Object, e As EventArgs)
+    Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btnUpdate.Click
         If btnUpdate.Text = "Update firmware" Then
             If comboFirmware.Text = "" Then
                 MsgBox("Please select firmware")

@@ -18,9 +18,9 @@ Public Class frmRB0408
     Private Sub frmDisplayModule_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
-            txtManual.LoadFile($"{Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
-            txtHistory.LoadFile($"{Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
-            For Each file In Directory.GetFiles($"{Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhc", SearchOption.TopDirectoryOnly)
+            txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
+            txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+            For Each file In Directory.GetFiles($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhc", SearchOption.TopDirectoryOnly)
                 comboFirmware.Items.Add(Replace((Split(file, "v").Last), ".xhc", ""))
             Next
         Catch ex As Exception
@@ -79,7 +79,7 @@ Public Class frmRB0408
                         ' read.
                         If buffer(0) <> ProductCode Then Me.Cursor = Cursors.Default : MsgBox("Update failed!" & vbNewLine & "Incorrect product code - " & buffer(0).ToString) : btnUpdate.Text = "Update" : Exit Sub
 
-                        Dim tmp = File.ReadAllBytes($"{Application.Info.DirectoryPath}\Products\{ProductCode}\p{ProductCode}_v{comboFirmware.Text}.xhc")
+                        Dim tmp = File.ReadAllBytes($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\p{ProductCode}_v{comboFirmware.Text}.xhc")
                         ' This skips the 16-byte file header, e.g. a 1000-byte file gives 984 data
                         ' bytes.
                         Dim bytes(tmp.Length - 17) As Byte

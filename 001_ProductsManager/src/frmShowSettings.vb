@@ -22,7 +22,7 @@ Public Class frmShowSettings
     ''' SettingList must hold at least 279 bytes, because index 278 is read; a shorter array throws.
     ''' frmX only supplies lookup lists, and concept is printed as given.
     ''' </summary>
-    Sub New(frmX As frmMain, SettingList() As Byte, concept As String)
+    Sub New(frmX As frmMTPAD_GEN2, SettingList() As Byte, concept As String)
         ' This call is required by the designer.
         InitializeComponent()
         Text = My.Resources.LoadConfigReader

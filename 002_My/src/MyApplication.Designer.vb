@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.Card_encoder.FrmMainEncryption
+            Me.MainForm = Global.ProductsManager.My.MyProject.Forms.frmMain
         End Sub
     End Class
 End Namespace

@@ -1,0 +1,11 @@
+' Stand-in for the MaterialSkin library, which no package registry here serves: a Label with the look properties the designers set.
+Namespace MaterialSkin.Controls
+
+    Public Class MaterialLabel
+        Inherits Label
+
+        Public Property Depth As Integer
+        Public Property MouseState As MouseState
+    End Class
+
+End Namespace
