@@ -289,10 +289,12 @@ Namespace SerialDevice
                 Dim name = $"flash-write block={ImageBlock(data)} address={BitConverter.ToUInt32(f, 5):X8} bytes={data.Length}"
                 BootReply(f, &H82, New Byte() {0}, name)
             ElseIf cmd = 3 AndAlso family = "eh259" AndAlso len = 69 Then
-                Array.Copy(f, 9, config, configBlock * 64, 64)
+                ' The four blocks all carry the address BC BC BC BC, so the device counts them.
+                Dim block = configBlock
+                Array.Copy(f, 9, config, block * 64, 64)
                 File.WriteAllBytes(StatePath("config.bin"), config)
-                configBlock = (configBlock + 1) Mod 4
-                BootReply(f, &H83, New Byte() {0}, $"config-write block={If(configBlock = 0, 3, configBlock - 1)}")
+                configBlock = (block + 1) Mod 4
+                BootReply(f, &H83, New Byte() {0}, $"config-write block={block}")
             Else
                 BootReply(f, cmd Or &H80, New Byte() {&HFC}, "unknown-command")
             End If
