@@ -255,8 +255,8 @@ Partial Public Class frmOSDP_Demo
         ComboTerminator.SelectedIndex = SettingList(99)
         Dim byteArray(15) As Byte
         Buffer.BlockCopy(SettingList, 128, byteArray, 0, 16)
-        ' Trailing zero bytes decode to NUL characters in the text box.
-        TxtProductName.Text = System.Text.Encoding.ASCII.GetString(byteArray)
+        ' The name is stored as UTF-16 (makeSettingsArray); the zero padding is dropped.
+        TxtProductName.Text = System.Text.Encoding.Unicode.GetString(byteArray).TrimEnd(ChrW(0))
 
     End Sub
     ''' <summary>

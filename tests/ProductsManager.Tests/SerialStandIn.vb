@@ -19,7 +19,9 @@ Friend Class SerialStandIn
         Dim args = String.Join(" ", {port, productCode.ToString, family, StateDir, LogFile}.Concat(options))
         device = Process.Start(New ProcessStartInfo(Path.Combine(repo, "stubs", "SerialDevice", "start-device.sh"), args) With {.UseShellExecute = False})
         Dim limit = Date.Now.AddSeconds(10)
-        While Not File.Exists(port) AndAlso Date.Now < limit
+        ' The device writes its state files once it runs, after socat has linked the port; the link
+        ' alone can still be the last run's, as a killed socat leaves it behind.
+        While Not (File.Exists(port) AndAlso File.Exists(Path.Combine(StateDir, "config.bin"))) AndAlso Date.Now < limit
             Thread.Sleep(50)
         End While
     End Sub
