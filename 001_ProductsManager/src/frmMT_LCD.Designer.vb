@@ -1,6 +1,21 @@
 Partial Class frmMT_LCD
     Inherits System.Windows.Forms.Form
 
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -1454,6 +1469,7 @@ Partial Class frmMT_LCD
         Me.comboMessageTextPositionY2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.flpDesign.SetFlowBreak(Me.comboMessageTextPositionY2, True)
         Me.comboMessageTextPositionY2.FormattingEnabled = True
+        Me.comboMessageTextPositionY2.Items.AddRange(New Object() {"0", "16", "32", "48", "64", "80", "96", "112", "128", "144"})
         Me.comboMessageTextPositionY2.Location = New System.Drawing.Point(451, 204)
         Me.comboMessageTextPositionY2.Margin = New System.Windows.Forms.Padding(0)
         Me.comboMessageTextPositionY2.Name = "comboMessageTextPositionY2"
@@ -1559,6 +1575,7 @@ Partial Class frmMT_LCD
         Me.comboMessageTextPositionY3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.flpDesign.SetFlowBreak(Me.comboMessageTextPositionY3, True)
         Me.comboMessageTextPositionY3.FormattingEnabled = True
+        Me.comboMessageTextPositionY3.Items.AddRange(New Object() {"0", "16", "32", "48", "64", "80", "96", "112", "128", "144"})
         Me.comboMessageTextPositionY3.Location = New System.Drawing.Point(451, 230)
         Me.comboMessageTextPositionY3.Margin = New System.Windows.Forms.Padding(0)
         Me.comboMessageTextPositionY3.Name = "comboMessageTextPositionY3"
@@ -2060,4 +2077,121 @@ Partial Class frmMT_LCD
 
     End Sub
 
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents btnClearText As System.Windows.Forms.Button
+    Friend WithEvents FlowLayoutPanel2 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnLoadDesign As System.Windows.Forms.Button
+    Friend WithEvents btnSaveDesign As System.Windows.Forms.Button
+    Friend WithEvents flpDesignOutput As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents lblFixedText3 As NoPaddingLabel
+    Friend WithEvents lblMessage1 As NoPaddingLabel
+    Friend WithEvents lblFixedText2 As NoPaddingLabel
+    Friend WithEvents lblDate As NoPaddingLabel
+    Friend WithEvents lblClock As NoPaddingLabel
+    Friend WithEvents lblFixedText1 As NoPaddingLabel
+    Friend WithEvents btnConfigure As System.Windows.Forms.Button
+    Friend WithEvents btnWriteCodes As System.Windows.Forms.Button
+    Friend WithEvents btnSetTime As System.Windows.Forms.Button
+    Friend WithEvents btnSendImage As System.Windows.Forms.Button
+    Friend WithEvents btnSendFixedTexts As System.Windows.Forms.Button
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents tabDesign As System.Windows.Forms.TabPage
+    Friend WithEvents flpDesign As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents chkBuzzer As System.Windows.Forms.CheckBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents btnLoadImage As System.Windows.Forms.Button
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents btnFixedTextBackcolor1 As System.Windows.Forms.Button
+    Friend WithEvents checkFixedTextTransparent1 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnFixedTextColor1 As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents comboFixedTextSize1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents comboFixedTextY1 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnTestFixText1 As System.Windows.Forms.Button
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents btnFixedTextBackcolor2 As System.Windows.Forms.Button
+    Friend WithEvents checkFixedTextTransparent2 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnFixedTextColor2 As System.Windows.Forms.Button
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents comboFixedTextSize2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents comboFixedTextY2 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnTestFixText2 As System.Windows.Forms.Button
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents btnFixedTextBackcolor3 As System.Windows.Forms.Button
+    Friend WithEvents checkFixedTextTransparent3 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnFixedTextColor3 As System.Windows.Forms.Button
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents comboFixedTextSize3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents comboFixedTextY3 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnTestFixText3 As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents btnClockBackColor As System.Windows.Forms.Button
+    Friend WithEvents checkClockTransparent As System.Windows.Forms.CheckBox
+    Friend WithEvents btnClockForeColor As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents comboClockFontSize As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents comboClockY As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents btnDateBackcolor As System.Windows.Forms.Button
+    Friend WithEvents checkDateTransparent As System.Windows.Forms.CheckBox
+    Friend WithEvents btnDateForecolor As System.Windows.Forms.Button
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents comboDateFontSize As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents comboDateY As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents btnMessageBackColor1 As System.Windows.Forms.Button
+    Friend WithEvents checkMessagesTransparent1 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnMessageForeColor1 As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents comboMessageTextSize1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents comboMessageTextPositionY1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents txtCardID As System.Windows.Forms.TextBox
+    Friend WithEvents btnDisplayID As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnCounter As System.Windows.Forms.Button
+    Friend WithEvents tabMessages As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents dgvMessages As System.Windows.Forms.DataGridView
+    Friend WithEvents colLanguage As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colEvent As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colMessageText1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colMessageText2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colDisplayTACode As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents btnLoadDefaultMessages As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents comboDisplayTime As System.Windows.Forms.ComboBox
+    Friend WithEvents tabFirmwareUpdate As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtManual As System.Windows.Forms.RichTextBox
+    Friend WithEvents txtHistory As System.Windows.Forms.RichTextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents FlowLayoutPanel3 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents lblX1 As System.Windows.Forms.Label
+    Friend WithEvents btnGetFirmware As System.Windows.Forms.Button
+    Friend WithEvents FlowLayoutPanel4 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents btnUpgradeFirmware As System.Windows.Forms.Button
+    Friend WithEvents lblFirmwareMessage As System.Windows.Forms.Label
+    Friend WithEvents FlowLayoutPanel5 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents lblFirmwareFile As System.Windows.Forms.Label
+    Friend WithEvents dialogSaveDesign As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents dialogOpenImage As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dialogOpenDesign As System.Windows.Forms.OpenFileDialog
 End Class

@@ -34,7 +34,34 @@ Partial Public Class frmMT_LCD
     Friend WithEvents txtCounterAvailable As TextBox
     Friend WithEvents comboFirmware As ComboBox
 
-    Private Sub btnMessageBackColor2_BackColorChanged(sender As Object, e As EventArgs)
+    Public Sub New(ByVal _ProductCode As Integer)
+        InitializeComponent()
+
+        ProductCode = _ProductCode
+        Me.Text = frmMain.comboProducts.Text
+    End Sub
+
+    Private Sub frmMT_LCD_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
+            txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+            For Each line As String In IO.Directory.GetFiles($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhb", IO.SearchOption.TopDirectoryOnly)
+                comboFirmware.Items.Add(Replace(Split(line, "v").Last, ".xhb", ""))
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub btnLoadImage_Click(sender As Object, e As EventArgs) Handles btnLoadImage.Click
+
+        If dialogOpenImage.ShowDialog = DialogResult.OK Then
+            panelLogo.BackgroundImage = Image.FromFile(dialogOpenImage.FileName)
+        End If
+
+    End Sub
+
+    Private Sub btnMessageBackColor2_BackColorChanged(sender As Object, e As EventArgs) Handles btnMessageBackColor2.BackColorChanged
 
         ' Both buttons show the colour pair: the back colour is set here, and the fore colour in
         ' the ForeColorChanged handler.
@@ -42,7 +69,7 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub checkMessagesTransparent2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub checkMessagesTransparent2_CheckedChanged(sender As Object, e As EventArgs) Handles checkMessagesTransparent2.CheckedChanged
 
         If checkMessagesTransparent2.Checked Then
             lblMessage2.BackColor = Color.Transparent
@@ -53,7 +80,7 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub btnMessageForeColor2_Click(sender As Object, e As EventArgs)
+    Private Sub btnMessageForeColor2_Click(sender As Object, e As EventArgs) Handles btnMessageForeColor2.Click
 
         ColorDialog1.Color = btnMessageForeColor2.ForeColor
 
@@ -63,28 +90,28 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub btnMessageForeColor2_ForeColorChanged(sender As Object, e As EventArgs)
+    Private Sub btnMessageForeColor2_ForeColorChanged(sender As Object, e As EventArgs) Handles btnMessageForeColor2.ForeColorChanged
 
         lblMessage2.ForeColor = btnMessageForeColor2.ForeColor
         btnMessageBackColor2.ForeColor = btnMessageForeColor2.ForeColor
 
     End Sub
 
-    Private Sub comboMessageTextSize2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub comboMessageTextSize2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboMessageTextSize2.SelectedIndexChanged
 
         ' The size is in pixels, not points, and the combo text must parse as an integer.
         lblMessage2.Font = New Font("Arial", CInt(comboMessageTextSize2.Text), GraphicsUnit.Pixel)
 
     End Sub
 
-    Private Sub comboMessageTextPositionY2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub comboMessageTextPositionY2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboMessageTextPositionY2.SelectedIndexChanged
 
         ' The combo text must parse as an integer pixel offset.
         lblMessage2.Top = CInt(comboMessageTextPositionY2.Text)
 
     End Sub
 
-    Private Sub btnMessageBackColor3_Click(sender As Object, e As EventArgs)
+    Private Sub btnMessageBackColor3_Click(sender As Object, e As EventArgs) Handles btnMessageBackColor3.Click
 
         ColorDialog1.Color = btnMessageBackColor3.BackColor
 
@@ -94,13 +121,13 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub btnMessageBackColor3_BackColorChanged(sender As Object, e As EventArgs)
+    Private Sub btnMessageBackColor3_BackColorChanged(sender As Object, e As EventArgs) Handles btnMessageBackColor3.BackColorChanged
 
         btnMessageForeColor3.BackColor = btnMessageBackColor3.BackColor
 
     End Sub
 
-    Private Sub checkMessagesTransparent3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub checkMessagesTransparent3_CheckedChanged(sender As Object, e As EventArgs) Handles checkMessagesTransparent3.CheckedChanged
 
         If checkMessagesTransparent3.Checked Then
             lblMessage3.BackColor = Color.Transparent
@@ -110,7 +137,7 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub btnMessageForeColor3_Click(sender As Object, e As EventArgs)
+    Private Sub btnMessageForeColor3_Click(sender As Object, e As EventArgs) Handles btnMessageForeColor3.Click
 
         ColorDialog1.Color = btnMessageForeColor3.ForeColor
 
@@ -120,20 +147,20 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub btnMessageForeColor3_ForeColorChanged(sender As Object, e As EventArgs)
+    Private Sub btnMessageForeColor3_ForeColorChanged(sender As Object, e As EventArgs) Handles btnMessageForeColor3.ForeColorChanged
 
         lblMessage3.ForeColor = btnMessageForeColor3.ForeColor
         btnMessageBackColor3.ForeColor = btnMessageForeColor3.ForeColor
 
     End Sub
 
-    Private Sub comboMessageTextSize3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub comboMessageTextSize3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboMessageTextSize3.SelectedIndexChanged
 
         lblMessage3.Font = New Font("Arial", CInt(comboMessageTextSize3.Text), GraphicsUnit.Pixel)
 
     End Sub
 
-    Private Sub comboMessageTextPositionY3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub comboMessageTextPositionY3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboMessageTextPositionY3.SelectedIndexChanged
 
         lblMessage3.Top = CInt(comboMessageTextPositionY3.Text)
 
@@ -259,7 +286,7 @@ Partial Public Class frmMT_LCD
 
     End Function
 
-    Private Sub btnSendImage_Click(sender As Object, e As EventArgs)
+    Private Sub btnSendImage_Click(sender As Object, e As EventArgs) Handles btnSendImage.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -317,7 +344,7 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub btnSendFixedTexts_Click(sender As Object, e As EventArgs)
+    Private Sub btnSendFixedTexts_Click(sender As Object, e As EventArgs) Handles btnSendFixedTexts.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -372,7 +399,7 @@ Partial Public Class frmMT_LCD
 
     End Function
 
-    Private Sub btnTestFixText1_Click(sender As Object, e As EventArgs)
+    Private Sub btnTestFixText1_Click(sender As Object, e As EventArgs) Handles btnTestFixText1.Click, btnTestFixText2.Click, btnTestFixText3.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -406,7 +433,7 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub btnGetFirmware_Click(sender As Object, e As EventArgs)
+    Private Sub btnGetFirmware_Click(sender As Object, e As EventArgs) Handles btnGetFirmware.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -433,7 +460,7 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub btnUpgradeFirmware_Click(sender As Object, e As EventArgs)
+    Private Sub btnUpgradeFirmware_Click(sender As Object, e As EventArgs) Handles btnUpgradeFirmware.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -560,13 +587,13 @@ Partial Public Class frmMT_LCD
 
     End Sub
 
-    Private Sub tmrFirmwareUpdate_Tick(sender As Object, e As EventArgs)
+    Private Sub tmrFirmwareUpdate_Tick(sender As Object, e As EventArgs) Handles tmrFirmwareUpdate.Tick
 
         tmrFirmwareUpdate.Enabled = False
 
     End Sub
 
-    Private Sub btnCounter_Click(sender As Object, e As EventArgs)
+    Private Sub btnCounter_Click(sender As Object, e As EventArgs) Handles btnCounter.Click
 
         Dim DataOut As New List(Of Byte)
         ' Each counter is a UShort sent low byte first, so the boxes must hold 0 to 65535; 300

@@ -10,14 +10,17 @@ Namespace SerialDevice
     ''' eh259, ws4: boot frames (§3), replies with the CRC from index 1; eh259 also takes configuration
     '''   writes (frmMTPX_OSDP_EH_259, frmWS4StandardReaders).
     ''' pic: page bootloader, 256-byte pages, 4-byte addresses (frmPIC24FJ_128Kb, frmPIC24FJ_128Kb_xhc).
-    ''' pic2: 256-byte pages, 2-byte addresses (frmMTPX_RS_MF, frmMT_LCD).
+    ''' pic2: 256-byte pages, 2-byte addresses (frmMTPX_RS_MF).
     ''' ex6: 64-byte pages, 2-byte addresses (frmEX6, frmRB0408).
+    ''' lcd: frames 22 02 LEN ID CMD data c0 c1 (§5), and after their RESET frame the page bootloader
+    '''   with 256-byte pages and 2-byte addresses (frmMT_LCD).
     ''' State in STATEDIR: password.txt, address.bin (4 bytes, the serial number), config.bin (32
     ''' blocks of 32 bytes), reset.key (20 bytes as in a .reset file; only read), firmware.bin (the
-    ''' last image received). Each frame gives one log line: "name details rx=HEX tx=HEX|-".
+    ''' last image received), picture.bin (lcd: 320 picture blocks of 128 bytes, each at its index).
+    ''' Each frame gives one log line: "name details rx=HEX tx=HEX|-".
     ''' </summary>
     Public Class Device
-        Public Shared ReadOnly Families As String() = {"isde", "gen2", "osdp", "eh259", "ws4", "pic", "pic2", "ex6"}
+        Public Shared ReadOnly Families As String() = {"isde", "gen2", "osdp", "eh259", "ws4", "pic", "pic2", "ex6", "lcd"}
 
         Const DefaultPassword As String = "000000"
         Const FirmwareMajor As Byte = 2, FirmwareMinor As Byte = 1, HardwareMajor As Byte = 1, HardwareMinor As Byte = 0
@@ -50,6 +53,8 @@ Namespace SerialDevice
         Dim newImage As Boolean = True
         Dim imageBlocks, imageBytes As Integer
         Dim configBlock As Integer
+        ''' <summary>lcd: True from the RESET frame to the end frame; the handshake is answered only then.</summary>
+        Dim lcdBootloader As Boolean
 
         Public Sub New(productCode As Integer, family As String, stateDir As String, logFile As String, output As Stream)
             Me.productCode = productCode
@@ -76,6 +81,9 @@ Namespace SerialDevice
                     pageAddressBytes = 2
                 Case "ex6"
                     pageSize = 64
+                    pageAddressBytes = 2
+                Case "lcd"
+                    pageSize = 256
                     pageAddressBytes = 2
             End Select
 
@@ -124,7 +132,7 @@ Namespace SerialDevice
 
         ''' <summary>The length of the frame at the start of b, 0 while it cannot be told yet, -1 for no frame.</summary>
         Private Function FrameLength(b As List(Of Byte)) As Integer
-            If pageSize > 0 Then
+            If pageSize > 0 AndAlso (family <> "lcd" OrElse lcdBootloader) Then
                 Dim n = Math.Min(4, b.Count)
                 If b.Take(n).SequenceEqual(Handshake.Take(n)) Then Return If(b.Count < 4, 0, 4)
                 If pageMode Then
@@ -135,6 +143,7 @@ Namespace SerialDevice
                     Return 2 + pageAddressBytes + pageSize
                 End If
             End If
+            If family = "lcd" AndAlso b(0) = &H22 Then Return If(b.Count < 3, 0, 5 + b(2))
             If b(0) = applicationStart Then Return If(b.Count < 6, 0, 8 + b(5))
             If bootFrames AndAlso b(0) = &H55 Then Return If(b.Count < 4, 0, 6 + b(3))
             Return -1
@@ -147,6 +156,8 @@ Namespace SerialDevice
                 Reply("handshake", f, New Byte() {CByte(productCode And &HFF), FirmwareMajor, FirmwareMinor, HardwareMajor, HardwareMinor, 0})
             ElseIf pageMode Then
                 Page(f)
+            ElseIf family = "lcd" Then
+                Lcd(f)
             ElseIf f(0) = applicationStart Then
                 Application(f)
             Else
@@ -312,10 +323,55 @@ Namespace SerialDevice
         End Sub
 #End Region
 
+#Region "Family D: frmMT_LCD frames 22 02 LEN ID CMD data c0 c1"
+        Private Sub Lcd(f As Byte())
+            Dim len = f(2)
+            Dim data = f.Skip(5).Take(len - 2).ToArray()
+            If f(1) <> 2 OrElse len < 2 OrElse Not CrcMatches(f, 1, 2 + len) Then
+                LcdReply(f, "crc-error", 255)
+                Return
+            End If
+            Select Case f(4)
+                Case 3
+                    Dim text = String.Concat(data.Skip(3).TakeWhile(Function(b) b <> 0).Select(Function(b) ChrW(b)))
+                    LcdReply(f, $"display-text head={HexText(data.Take(3))} text={text}", If(data.Length = 19, 0, 186))
+                Case 6
+                    Dim index = If(data.Length = 130, BitConverter.ToUInt16(data, 0), 320)
+                    If index >= 320 Then
+                        LcdReply(f, "write-picture", 191)
+                        Return
+                    End If
+                    Dim picture = If(File.Exists(StatePath("picture.bin")), File.ReadAllBytes(StatePath("picture.bin")), New Byte(320 * 128 - 1) {})
+                    Array.Copy(data, 2, picture, index * 128, 128)
+                    File.WriteAllBytes(StatePath("picture.bin"), picture)
+                    LcdReply(f, $"write-picture index={index}", 0)
+                Case 9
+                    LcdReply(f, "get-firmware-version", FirmwareMinor, FirmwareMajor)
+                Case 13
+                    Dim name = If(data.Length <> 10, "display-counter", $"display-counter in={BitConverter.ToUInt16(data, 0)} available={BitConverter.ToUInt16(data, 2)} time={data(4):00}:{data(5):00}:{data(6):00} date={data(7):00}.{data(8):00}.{data(9):00}")
+                    Reply(name, f, Nothing)
+                Case 7
+                    lcdBootloader = True
+                    Reply("reset", f, Nothing)
+                Case Else
+                    LcdReply(f, "unknown-command", 255)
+            End Select
+        End Sub
+
+        ''' <summary>22 02 LEN ID CMD data c0 c1, echoing ID and CMD, CRC from index 1.</summary>
+        Private Sub LcdReply(f As Byte(), name As String, ParamArray data As Byte())
+            Dim r As New List(Of Byte) From {&H22, 2, CByte(2 + data.Length), f(3), f(4)}
+            r.AddRange(data)
+            r.AddRange(Crc(r, 1, r.Count - 1))
+            Reply(name, f, r.ToArray())
+        End Sub
+#End Region
+
 #Region "Family C: page bootloader 55 PC ADDR DATA, end 55 PC FF FF"
         Private Sub Page(f As Byte())
             If f.Length = 4 Then
                 pageMode = False
+                lcdBootloader = False
                 Reply($"end pages={imageBlocks} bytes={imageBytes}", f, Nothing)
             ElseIf f(1) <> (productCode And &HFF) Then
                 Reply("page-other-product", f, Nothing)

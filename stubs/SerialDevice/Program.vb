@@ -3,7 +3,7 @@ Namespace SerialDevice
 
     ''' <summary>
     ''' SerialDevice.exe PRODUCTCODE FAMILY STATEDIR LOGFILE [--password TEXT] [--wrong-password] [--lockout]
-    ''' FAMILY: isde, gen2, osdp, eh259, ws4, pic, pic2, ex6 (see Device). Runs until stdin ends.
+    ''' FAMILY: isde, gen2, osdp, eh259, ws4, pic, pic2, ex6, lcd (see Device). Runs until stdin ends.
     ''' </summary>
     Module Program
         ''' <summary>Bytes of an unfinished frame are dropped after this long without more.</summary>

@@ -16,6 +16,7 @@ Friend Class SerialStandIn
         Me.Port = port
         Directory.CreateDirectory(StateDir)
         Dim repo = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        File.Delete(port)
         Dim args = String.Join(" ", {port, productCode.ToString, family, StateDir, LogFile}.Concat(options))
         device = Process.Start(New ProcessStartInfo(Path.Combine(repo, "stubs", "SerialDevice", "start-device.sh"), args) With {.UseShellExecute = False})
         Dim limit = Date.Now.AddSeconds(10)
@@ -45,6 +46,7 @@ Friend Class SerialStandIn
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not device.HasExited Then device.Kill()
         device.WaitForExit()
+        File.Delete(Port)
         Directory.Delete(StateDir, True)
     End Sub
 End Class

@@ -15,7 +15,7 @@ Public Class StartTests
                    Main.Show()
                    Assert.Equal("Products Manager", Main.Text)
                    Dim names = Main.comboProducts.Items.Cast(Of DataRowView).Select(Function(r) r("Name").ToString).ToList
-                   Assert.Equal(14, names.Count)
+                   Assert.Equal(15, names.Count)
                    For i = 0 To names.Count - 1
                        Main.comboProducts.SelectedIndex = i
                        Main.btnOpen.PerformClick()

@@ -70,7 +70,12 @@ Friend Module UI
     Private Sub Watch(sender As Object, e As EventArgs)
         For Each f In Application.OpenForms.Cast(Of Form).ToArray
             If Not f.Modal OrElse Not f.Visible OrElse f.IsDisposed Then Continue For
-            If Not seen.ContainsKey(f) Then seen(f) = Date.Now : Continue For
+            If Not seen.ContainsKey(f) Then
+                seen(f) = Date.Now
+                ' A dialog may show the same form again (the colour dialog does): once hidden, it is new.
+                AddHandler f.VisibleChanged, Sub() If Not f.Visible Then seen.Remove(f)
+                Continue For
+            End If
             If seen(f) = Date.MaxValue Then Continue For
             If pending.Count > 0 Then
                 seen(f) = Date.MaxValue
