@@ -27,6 +27,8 @@ Public Class frmAbout
             ' The shell opens the label text, so it must be a URL; errors are ignored.
             Process.Start(Me.lblCompanyWeb.Text)
         Catch
+            ' Mono's shell start finds no desktop shell; hand the address to xdg-open.
+            Try : Process.Start("xdg-open", $"""{Me.lblCompanyWeb.Text}""") : Catch : End Try
         End Try
     End Sub
 #End Region

@@ -1030,7 +1030,7 @@ Public Class frmISDE_R1
             Dim Files As String() = System.IO.Directory.GetFiles(directory, "*.template", IO.SearchOption.TopDirectoryOnly)
 
             For Each file In Files
-                ComboBoxTemplates.Items.Add(Replace(Split(file, "\").Last, ".template", ""))
+                ComboBoxTemplates.Items.Add(Replace(IO.Path.GetFileName(file), ".template", ""))
             Next
         End If
     End Sub

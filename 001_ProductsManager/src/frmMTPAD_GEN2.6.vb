@@ -163,7 +163,7 @@ Partial Public Class frmMTPAD_GEN2
         If Directory.Exists(TemplatesDir) Then
             For Each template As String In Directory.GetFiles(TemplatesDir, "*.template", SearchOption.TopDirectoryOnly)
                 ' Shows the file name without its folder and without ".template".
-                ComboBoxTemplates.Items.Add(Replace(Split(template, "\").Last, ".template", ""))
+                ComboBoxTemplates.Items.Add(Replace(IO.Path.GetFileName(template), ".template", ""))
             Next
         End If
 

@@ -330,7 +330,7 @@ Partial Public Class frmOSDP_Demo
             For Each f In files
                 ' Replace removes every ".template" in the name, case-sensitively, not only the
                 ' extension.
-                ComboBoxTemplates.Items.Add(Replace(Split(f, "\").Last, ".template", ""))
+                ComboBoxTemplates.Items.Add(Replace(IO.Path.GetFileName(f), ".template", ""))
             Next f
         End If
 

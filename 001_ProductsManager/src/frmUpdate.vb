@@ -72,6 +72,8 @@ Public Class frmUpdate
         Try
             Process.Start(modVariabli.OEM.DownloadFolder)
         Catch ex As Exception
+            ' Mono's shell start finds no desktop shell; hand the folder to xdg-open.
+            Try : Process.Start("xdg-open", $"""{modVariabli.OEM.DownloadFolder}""") : Catch : End Try
 
         End Try
 
