@@ -25,9 +25,21 @@ Public Class StartTests
                        Assert.Equal(Main.comboProducts.Text, names(i))
                        Dim manual = UI.Descendants(product).OfType(Of RichTextBox).FirstOrDefault(Function(t) t.Name = "txtManual")
                        Assert.Equal("Manual", manual.Text.Trim)
+                       Dim history = UI.Descendants(product).OfType(Of RichTextBox).FirstOrDefault(Function(t) t.Name = "txtHistory")
+                       Assert.Equal("Revision history", history.Text.Trim)
                        product.Close()
                    Next
                    Assert.Empty(UI.Messages)
+
+                   ' The chosen product is saved on closing and chosen again at the next start.
+                   Global.ProductsManager.My.Settings.Reload()
+                   Dim chosen = (Global.ProductsManager.My.Settings.SelectedReader + 1) Mod names.Count
+                   Main.comboProducts.SelectedIndex = chosen
+                   Main.Close()
+                   Global.ProductsManager.My.Settings.Reload()
+                   Assert.Equal(chosen, Global.ProductsManager.My.Settings.SelectedReader)
+                   Main.Show()
+                   Assert.Equal(chosen, Main.comboProducts.SelectedIndex)
                End Sub)
     End Sub
 
