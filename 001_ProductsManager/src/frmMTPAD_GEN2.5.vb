@@ -356,9 +356,9 @@ Partial Public Class frmMTPAD_GEN2
         ComboOSDPCardDataReport.SelectedIndex = SettingList(38)
         ComboOSDPReadDirection.SelectedIndex = SettingList(39)
         checkSCBK_D_AlwaysValid.Checked = SettingList(41) = 1
+        ComboBoxWiegandMode.SelectedIndex = SettingList(66)
         ComboBoxCardWiegand.SelectedValue = SettingList(64)
         ComboBoxPINWiegand.Text = SettingList(65).ToString
-        ComboBoxWiegandMode.SelectedIndex = SettingList(66)
         ComboBoxPINLength.SelectedIndex = SettingList(67)
         CheckBoxBuzzer.Checked = (SettingList(68) And 1) = 1
         ComboBuzzerInput.SelectedIndex = SettingList(69)

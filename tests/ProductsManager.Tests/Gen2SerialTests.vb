@@ -201,6 +201,8 @@ Public Class Gen2SerialTests
                        w.ComboBoxPINLength.SelectedIndex = 2
                        w.ComboBaudRate.SelectedIndex = 2
                        w.TxtWS4tName.Text = "Lobby"
+                       w.ComboBoxWiegandMode.SelectedIndex = 1
+                       Gen2Tests.CardWiegand(w).SelectedValue = CByte(58)
                        UI.Answer(UI.Click("OK"))
                        Press(w.btnSendConfig)
 
@@ -212,6 +214,8 @@ Public Class Gen2SerialTests
                        w.ComboBoxPINLength.SelectedIndex = 4
                        w.ComboBaudRate.SelectedIndex = 0
                        w.TxtWS4tName.Text = "MTPAD GEN2"
+                       w.ComboBoxWiegandMode.SelectedIndex = 0
+                       Gen2Tests.CardWiegand(w).SelectedValue = CByte(26)
                        UI.Answer(UI.Click("OK"))
                        Press(w.ButtonLoadFromDevice)
                        Assert.Equal({"Send configuration to device done.", "Configuration is loaded."}, Texts)
@@ -223,6 +227,9 @@ Public Class Gen2SerialTests
                        Assert.Equal(2, w.ComboBoxPINLength.SelectedIndex)
                        Assert.Equal(2, w.ComboBaudRate.SelectedIndex)
                        Assert.Equal("Lobby", w.TxtWS4tName.Text)
+                       ' The loaded EWS mode rebinds the card lengths; the loaded length stays chosen.
+                       Assert.Equal(1, w.ComboBoxWiegandMode.SelectedIndex)
+                       Assert.Equal(CByte(58), Gen2Tests.CardWiegand(w).SelectedValue)
                    End Sub)
         End Using
     End Sub

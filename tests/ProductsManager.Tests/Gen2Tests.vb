@@ -83,9 +83,13 @@ Public Class Gen2Tests
                    Try
                        Dim g = OpenGen2()
                        g.flpMifareEncryption.Visible = True ' the mode handler keeps this panel hidden
+                       Dim outside As String() = Nothing
                        Dim fill As Action(Of Form) =
                            Sub(f)
                                Dim d = DirectCast(f, frmEncryption)
+                               ' Save, Cancel, the Generate buttons and the help marks lie inside the dialog.
+                               outside = UI.Descendants(d).Where(Function(c) d.RectangleToClient(c.RectangleToScreen(c.ClientRectangle)).Right > d.ClientSize.Width).
+                                   Select(Function(c) c.Name).ToArray
                                d.btnSave.PerformClick()
                                d.txtName.Text = "h5 key"
                                d.rbCustomMasterKey.Checked = True
@@ -104,6 +108,7 @@ Public Class Gen2Tests
                            End Sub
                        UI.Answer(Later(fill), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"))
                        g.btnSaveNewEncryptionParameters.PerformClick()
+                       Assert.Equal(New String() {}, outside)
                        Assert.Equal("h5 key", g.ComboEncryptions.Text)
                        Dim saved As New DesfireEncryption(EncryptionFile("h5 key"))
                        Assert.False(saved.isCorrupted)
@@ -219,7 +224,7 @@ Public Class Gen2Tests
                End Sub)
     End Sub
 
-    Private Shared Function CardWiegand(g As frmMTPAD_GEN2) As ComboBox
+    Friend Shared Function CardWiegand(g As frmMTPAD_GEN2) As ComboBox
         Return UI.Descendants(g).OfType(Of ComboBox).First(Function(c) c.Name = "ComboBoxCardWiegand")
     End Function
 
@@ -284,7 +289,8 @@ Public Class Gen2Tests
                    Assert.True(openAfterMismatch)
                    Assert.Equal(DialogResult.OK, result)
                    ' Without a desktop reader the card is not written.
-                   Assert.Equal({"Password6char", "New password6char", "Confirm password nomatch", "Desktop reader not found"}, Texts())
+                   Assert.Equal({"The password must have 6 characters.", "The new password must have 6 characters.",
+                                 "The confirmed password does not match the new password.", "Desktop reader not found"}, Texts())
                    Assert.True(g.btnCreateConfigCard.Enabled)
                End Sub)
     End Sub

@@ -174,6 +174,8 @@ Public Class SerialWindowTests
         Using dev = StartDevice(78, "osdp")
             UI.Run(Sub()
                        Dim window = CType(OpenProduct(78), frmOSDP_Demo)
+                       ' The tabs take the window's height below the port row.
+                       Assert.True(window.TabControl1.Height > window.ClientSize.Height * 3 \ 4, $"{window.TabControl1.Height} of {window.ClientSize.Height}")
                        PickPort(window)
                        UI.Answer(UI.Click("OK"))
                        Click(window.btnConnectToDevice)

@@ -201,7 +201,7 @@ Public Class UsbDeviceTests
                        usb.comboFirmware.SelectedItem = "1.0"
                        UI.Answer(UI.Click("OK"), UI.Click("OK"))
                        usb.btnUpdate.PerformClick()
-                       Assert.Equal("Products Manager: Firmware upgrade warning", UI.Messages(1))
+                       Assert.Equal("Products Manager: Do not disconnect the reader while the firmware is upgraded. Continue?", UI.Messages(1))
                        Assert.EndsWith(": Firmware upgrade done", UI.Messages(2))
                        ' Another reader type is not this product's reader.
                        Environment.SetEnvironmentVariable("DESKTOPREADER_TYPE", "41")
