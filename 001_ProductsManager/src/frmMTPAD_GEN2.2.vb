@@ -345,8 +345,8 @@ Partial Public Class frmMTPAD_GEN2
                     TabDeviceConfiguration.TabPages.Remove(TabPagePassword)
                     TabDeviceConfiguration.TabPages.Remove(TabPageSerialNumber)
                     ProductFolder = String.Format("{0}\Products\{1} - Alvinex\", My.Application.Info.DirectoryPath, ProductCode)
-                    cboAlvinexDataOffset.SelectedIndex = 0
-                    cboAlvinexDataLength.SelectedIndex = 3
+                    cboDesicoDataOffset.SelectedIndex = 0
+                    cboDesicoDataLength.SelectedIndex = 3
                     lblPassword.Visible = False
                     txtPassword.Visible = False
                     btnCreateConfigCard.Visible = False
@@ -354,7 +354,7 @@ Partial Public Class frmMTPAD_GEN2
                     lblUSBReader.Visible = False
                     lblAboutDesktopReader.Visible = False
                 Case Else
-                    TabDeviceConfiguration.TabPages.Remove(TabAlvinex)
+                    TabDeviceConfiguration.TabPages.Remove(TabDesico)
                     ProductFolder = String.Format("{0}\Products\{1}\", My.Application.Info.DirectoryPath, ProductCode)
             End Select
 

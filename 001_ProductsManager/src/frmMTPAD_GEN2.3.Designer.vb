@@ -613,79 +613,79 @@ Partial Class frmMTPAD_GEN2
         Me.Label6.Size = New System.Drawing.Size(58, 15)
         Me.Label6.TabIndex = 0
         '
-        'TabAlvinex
+        'TabDesico
         '
-        Me.TabAlvinex.Controls.Add(Me.tlpAlvinexConfiguration)
-        Me.TabAlvinex.Location = New System.Drawing.Point(4, 28)
-        Me.TabAlvinex.Name = "TabAlvinex"
-        Me.TabAlvinex.Padding = New System.Windows.Forms.Padding(10, 20, 0, 0)
-        Me.TabAlvinex.Size = New System.Drawing.Size(1038, 537)
-        Me.TabAlvinex.TabIndex = 8
-        Me.TabAlvinex.Text = "Configuration"
-        Me.TabAlvinex.UseVisualStyleBackColor = True
+        Me.TabDesico.Controls.Add(Me.tlpDesicoConfiguration)
+        Me.TabDesico.Location = New System.Drawing.Point(4, 28)
+        Me.TabDesico.Name = "TabDesico"
+        Me.TabDesico.Padding = New System.Windows.Forms.Padding(10, 20, 0, 0)
+        Me.TabDesico.Size = New System.Drawing.Size(1038, 537)
+        Me.TabDesico.TabIndex = 8
+        Me.TabDesico.Text = "Configuration"
+        Me.TabDesico.UseVisualStyleBackColor = True
         '
-        'tlpAlvinexConfiguration
+        'tlpDesicoConfiguration
         '
-        Me.tlpAlvinexConfiguration.AutoSize = True
-        Me.tlpAlvinexConfiguration.ColumnCount = 2
-        Me.tlpAlvinexConfiguration.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.tlpAlvinexConfiguration.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.FlowLayoutPanel1, 1, 3)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.Label1, 0, 3)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.lblAlvinexDeviceInfo, 1, 4)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.btnAlvinexConfigure, 0, 4)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.cboAlvinexDataLength, 1, 2)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.lblAlvinexDataFormat, 0, 0)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.lblAlvinexDataLength, 0, 2)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.lblAlvinexDataOffset, 0, 1)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.flpAlvinexDataFormat, 1, 0)
-        Me.tlpAlvinexConfiguration.Controls.Add(Me.cboAlvinexDataOffset, 1, 1)
-        Me.tlpAlvinexConfiguration.Dock = System.Windows.Forms.DockStyle.Top
-        Me.tlpAlvinexConfiguration.Location = New System.Drawing.Point(10, 20)
-        Me.tlpAlvinexConfiguration.Name = "tlpAlvinexConfiguration"
-        Me.tlpAlvinexConfiguration.RowCount = 5
-        Me.tlpAlvinexConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.tlpAlvinexConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.tlpAlvinexConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
-        Me.tlpAlvinexConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.tlpAlvinexConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.tlpAlvinexConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
-        Me.tlpAlvinexConfiguration.Size = New System.Drawing.Size(1028, 168)
-        Me.tlpAlvinexConfiguration.TabIndex = 3
+        Me.tlpDesicoConfiguration.AutoSize = True
+        Me.tlpDesicoConfiguration.ColumnCount = 2
+        Me.tlpDesicoConfiguration.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.tlpDesicoConfiguration.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tlpDesicoConfiguration.Controls.Add(Me.FlowLayoutPanel1, 1, 3)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.Label1, 0, 3)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.lblDesicoDeviceInfo, 1, 4)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.btnDesicoConfigure, 0, 4)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.cboDesicoDataLength, 1, 2)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.lblDesicoDataFormat, 0, 0)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.lblDesicoDataLength, 0, 2)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.lblDesicoDataOffset, 0, 1)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.flpDesicoDataFormat, 1, 0)
+        Me.tlpDesicoConfiguration.Controls.Add(Me.cboDesicoDataOffset, 1, 1)
+        Me.tlpDesicoConfiguration.Dock = System.Windows.Forms.DockStyle.Top
+        Me.tlpDesicoConfiguration.Location = New System.Drawing.Point(10, 20)
+        Me.tlpDesicoConfiguration.Name = "tlpDesicoConfiguration"
+        Me.tlpDesicoConfiguration.RowCount = 5
+        Me.tlpDesicoConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.tlpDesicoConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.tlpDesicoConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.tlpDesicoConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.tlpDesicoConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.tlpDesicoConfiguration.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+        Me.tlpDesicoConfiguration.Size = New System.Drawing.Size(1028, 168)
+        Me.tlpDesicoConfiguration.TabIndex = 3
         '
         'FlowLayoutPanel1
         '
         Me.FlowLayoutPanel1.AutoSize = True
         Me.FlowLayoutPanel1.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.FlowLayoutPanel1.Controls.Add(Me.rbAlvinexMSB)
-        Me.FlowLayoutPanel1.Controls.Add(Me.rbAlvinexLSB)
+        Me.FlowLayoutPanel1.Controls.Add(Me.rbDesicoMSB)
+        Me.FlowLayoutPanel1.Controls.Add(Me.rbDesicoLSB)
         Me.FlowLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.FlowLayoutPanel1.Location = New System.Drawing.Point(168, 95)
         Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
         Me.FlowLayoutPanel1.Size = New System.Drawing.Size(857, 26)
         Me.FlowLayoutPanel1.TabIndex = 18
         '
-        'rbAlvinexMSB
+        'rbDesicoMSB
         '
-        Me.rbAlvinexMSB.AutoSize = True
-        Me.rbAlvinexMSB.Checked = True
-        Me.rbAlvinexMSB.Location = New System.Drawing.Point(3, 3)
-        Me.rbAlvinexMSB.Name = "rbAlvinexMSB"
-        Me.rbAlvinexMSB.Size = New System.Drawing.Size(82, 20)
-        Me.rbAlvinexMSB.TabIndex = 0
-        Me.rbAlvinexMSB.TabStop = True
-        Me.rbAlvinexMSB.Text = "MSB First"
-        Me.rbAlvinexMSB.UseVisualStyleBackColor = True
+        Me.rbDesicoMSB.AutoSize = True
+        Me.rbDesicoMSB.Checked = True
+        Me.rbDesicoMSB.Location = New System.Drawing.Point(3, 3)
+        Me.rbDesicoMSB.Name = "rbDesicoMSB"
+        Me.rbDesicoMSB.Size = New System.Drawing.Size(82, 20)
+        Me.rbDesicoMSB.TabIndex = 0
+        Me.rbDesicoMSB.TabStop = True
+        Me.rbDesicoMSB.Text = "MSB First"
+        Me.rbDesicoMSB.UseVisualStyleBackColor = True
         '
-        'rbAlvinexLSB
+        'rbDesicoLSB
         '
-        Me.rbAlvinexLSB.AutoSize = True
-        Me.rbAlvinexLSB.Location = New System.Drawing.Point(91, 3)
-        Me.rbAlvinexLSB.Name = "rbAlvinexLSB"
-        Me.rbAlvinexLSB.Size = New System.Drawing.Size(78, 20)
-        Me.rbAlvinexLSB.TabIndex = 1
-        Me.rbAlvinexLSB.Text = "LSB First"
-        Me.rbAlvinexLSB.UseVisualStyleBackColor = True
+        Me.rbDesicoLSB.AutoSize = True
+        Me.rbDesicoLSB.Location = New System.Drawing.Point(91, 3)
+        Me.rbDesicoLSB.Name = "rbDesicoLSB"
+        Me.rbDesicoLSB.Size = New System.Drawing.Size(78, 20)
+        Me.rbDesicoLSB.TabIndex = 1
+        Me.rbDesicoLSB.Text = "LSB First"
+        Me.rbDesicoLSB.UseVisualStyleBackColor = True
         '
         'Label1
         '
@@ -698,128 +698,128 @@ Partial Class frmMTPAD_GEN2
         Me.Label1.TabIndex = 17
         Me.Label1.Text = "MSB/LSB"
         '
-        'lblAlvinexDeviceInfo
+        'lblDesicoDeviceInfo
         '
-        Me.lblAlvinexDeviceInfo.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.lblDesicoDeviceInfo.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lblAlvinexDeviceInfo.BackColor = System.Drawing.Color.White
-        Me.lblAlvinexDeviceInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
-        Me.lblAlvinexDeviceInfo.ForeColor = System.Drawing.Color.Black
-        Me.lblAlvinexDeviceInfo.Location = New System.Drawing.Point(170, 124)
-        Me.lblAlvinexDeviceInfo.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
-        Me.lblAlvinexDeviceInfo.Name = "lblAlvinexDeviceInfo"
-        Me.lblAlvinexDeviceInfo.Padding = New System.Windows.Forms.Padding(3)
-        Me.lblAlvinexDeviceInfo.Size = New System.Drawing.Size(853, 44)
-        Me.lblAlvinexDeviceInfo.TabIndex = 16
-        Me.lblAlvinexDeviceInfo.Text = "0"
-        Me.lblAlvinexDeviceInfo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblDesicoDeviceInfo.BackColor = System.Drawing.Color.White
+        Me.lblDesicoDeviceInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.lblDesicoDeviceInfo.ForeColor = System.Drawing.Color.Black
+        Me.lblDesicoDeviceInfo.Location = New System.Drawing.Point(170, 124)
+        Me.lblDesicoDeviceInfo.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
+        Me.lblDesicoDeviceInfo.Name = "lblDesicoDeviceInfo"
+        Me.lblDesicoDeviceInfo.Padding = New System.Windows.Forms.Padding(3)
+        Me.lblDesicoDeviceInfo.Size = New System.Drawing.Size(853, 44)
+        Me.lblDesicoDeviceInfo.TabIndex = 16
+        Me.lblDesicoDeviceInfo.Text = "0"
+        Me.lblDesicoDeviceInfo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'btnAlvinexConfigure
+        'btnDesicoConfigure
         '
-        Me.btnAlvinexConfigure.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.btnAlvinexConfigure.BackColor = System.Drawing.Color.White
-        Me.btnAlvinexConfigure.Density = MaterialSkin.Controls.MaterialButton.MaterialButtonDensity.[Default]
-        Me.btnAlvinexConfigure.Depth = 0
-        Me.btnAlvinexConfigure.HighEmphasis = True
-        Me.btnAlvinexConfigure.Icon = Nothing
-        Me.btnAlvinexConfigure.Location = New System.Drawing.Point(5, 128)
-        Me.btnAlvinexConfigure.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
-        Me.btnAlvinexConfigure.MouseState = MaterialSkin.MouseState.HOVER
-        Me.btnAlvinexConfigure.Name = "btnAlvinexConfigure"
-        Me.btnAlvinexConfigure.Size = New System.Drawing.Size(155, 36)
-        Me.btnAlvinexConfigure.TabIndex = 15
-        Me.btnAlvinexConfigure.Text = "Configure device"
-        Me.btnAlvinexConfigure.Type = MaterialSkin.Controls.MaterialButton.MaterialButtonType.Contained
-        Me.btnAlvinexConfigure.UseAccentColor = False
-        Me.btnAlvinexConfigure.UseVisualStyleBackColor = False
+        Me.btnDesicoConfigure.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.btnDesicoConfigure.BackColor = System.Drawing.Color.White
+        Me.btnDesicoConfigure.Density = MaterialSkin.Controls.MaterialButton.MaterialButtonDensity.[Default]
+        Me.btnDesicoConfigure.Depth = 0
+        Me.btnDesicoConfigure.HighEmphasis = True
+        Me.btnDesicoConfigure.Icon = Nothing
+        Me.btnDesicoConfigure.Location = New System.Drawing.Point(5, 128)
+        Me.btnDesicoConfigure.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
+        Me.btnDesicoConfigure.MouseState = MaterialSkin.MouseState.HOVER
+        Me.btnDesicoConfigure.Name = "btnDesicoConfigure"
+        Me.btnDesicoConfigure.Size = New System.Drawing.Size(155, 36)
+        Me.btnDesicoConfigure.TabIndex = 15
+        Me.btnDesicoConfigure.Text = "Configure device"
+        Me.btnDesicoConfigure.Type = MaterialSkin.Controls.MaterialButton.MaterialButtonType.Contained
+        Me.btnDesicoConfigure.UseAccentColor = False
+        Me.btnDesicoConfigure.UseVisualStyleBackColor = False
         '
-        'cboAlvinexDataLength
+        'cboDesicoDataLength
         '
-        Me.cboAlvinexDataLength.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboAlvinexDataLength.FormattingEnabled = True
-        Me.cboAlvinexDataLength.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16"})
-        Me.cboAlvinexDataLength.Location = New System.Drawing.Point(168, 65)
-        Me.cboAlvinexDataLength.Name = "cboAlvinexDataLength"
-        Me.cboAlvinexDataLength.Size = New System.Drawing.Size(82, 24)
-        Me.cboAlvinexDataLength.TabIndex = 5
+        Me.cboDesicoDataLength.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDesicoDataLength.FormattingEnabled = True
+        Me.cboDesicoDataLength.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16"})
+        Me.cboDesicoDataLength.Location = New System.Drawing.Point(168, 65)
+        Me.cboDesicoDataLength.Name = "cboDesicoDataLength"
+        Me.cboDesicoDataLength.Size = New System.Drawing.Size(82, 24)
+        Me.cboDesicoDataLength.TabIndex = 5
         '
-        'lblAlvinexDataFormat
+        'lblDesicoDataFormat
         '
-        Me.lblAlvinexDataFormat.Anchor = System.Windows.Forms.AnchorStyles.Left
-        Me.lblAlvinexDataFormat.AutoSize = True
-        Me.lblAlvinexDataFormat.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblAlvinexDataFormat.Location = New System.Drawing.Point(3, 8)
-        Me.lblAlvinexDataFormat.Name = "lblAlvinexDataFormat"
-        Me.lblAlvinexDataFormat.Size = New System.Drawing.Size(76, 16)
-        Me.lblAlvinexDataFormat.TabIndex = 0
-        Me.lblAlvinexDataFormat.Text = "Data format"
+        Me.lblDesicoDataFormat.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.lblDesicoDataFormat.AutoSize = True
+        Me.lblDesicoDataFormat.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDesicoDataFormat.Location = New System.Drawing.Point(3, 8)
+        Me.lblDesicoDataFormat.Name = "lblDesicoDataFormat"
+        Me.lblDesicoDataFormat.Size = New System.Drawing.Size(76, 16)
+        Me.lblDesicoDataFormat.TabIndex = 0
+        Me.lblDesicoDataFormat.Text = "Data format"
         '
-        'lblAlvinexDataLength
+        'lblDesicoDataLength
         '
-        Me.lblAlvinexDataLength.Anchor = System.Windows.Forms.AnchorStyles.Left
-        Me.lblAlvinexDataLength.AutoSize = True
-        Me.lblAlvinexDataLength.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblAlvinexDataLength.Location = New System.Drawing.Point(3, 69)
-        Me.lblAlvinexDataLength.Name = "lblAlvinexDataLength"
-        Me.lblAlvinexDataLength.Size = New System.Drawing.Size(75, 16)
-        Me.lblAlvinexDataLength.TabIndex = 1
-        Me.lblAlvinexDataLength.Text = "Data length"
+        Me.lblDesicoDataLength.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.lblDesicoDataLength.AutoSize = True
+        Me.lblDesicoDataLength.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDesicoDataLength.Location = New System.Drawing.Point(3, 69)
+        Me.lblDesicoDataLength.Name = "lblDesicoDataLength"
+        Me.lblDesicoDataLength.Size = New System.Drawing.Size(75, 16)
+        Me.lblDesicoDataLength.TabIndex = 1
+        Me.lblDesicoDataLength.Text = "Data length"
         '
-        'lblAlvinexDataOffset
+        'lblDesicoDataOffset
         '
-        Me.lblAlvinexDataOffset.Anchor = System.Windows.Forms.AnchorStyles.Left
-        Me.lblAlvinexDataOffset.AutoSize = True
-        Me.lblAlvinexDataOffset.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblAlvinexDataOffset.Location = New System.Drawing.Point(3, 39)
-        Me.lblAlvinexDataOffset.Name = "lblAlvinexDataOffset"
-        Me.lblAlvinexDataOffset.Size = New System.Drawing.Size(71, 16)
-        Me.lblAlvinexDataOffset.TabIndex = 2
-        Me.lblAlvinexDataOffset.Text = "Data offset"
+        Me.lblDesicoDataOffset.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.lblDesicoDataOffset.AutoSize = True
+        Me.lblDesicoDataOffset.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDesicoDataOffset.Location = New System.Drawing.Point(3, 39)
+        Me.lblDesicoDataOffset.Name = "lblDesicoDataOffset"
+        Me.lblDesicoDataOffset.Size = New System.Drawing.Size(71, 16)
+        Me.lblDesicoDataOffset.TabIndex = 2
+        Me.lblDesicoDataOffset.Text = "Data offset"
         '
-        'flpAlvinexDataFormat
+        'flpDesicoDataFormat
         '
-        Me.flpAlvinexDataFormat.AutoSize = True
-        Me.flpAlvinexDataFormat.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.flpAlvinexDataFormat.Controls.Add(Me.rbAlvinexDataFormatHex)
-        Me.flpAlvinexDataFormat.Controls.Add(Me.rbAlvinexDataFormatBCD)
-        Me.flpAlvinexDataFormat.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.flpAlvinexDataFormat.Location = New System.Drawing.Point(168, 3)
-        Me.flpAlvinexDataFormat.Name = "flpAlvinexDataFormat"
-        Me.flpAlvinexDataFormat.Size = New System.Drawing.Size(857, 26)
-        Me.flpAlvinexDataFormat.TabIndex = 3
+        Me.flpDesicoDataFormat.AutoSize = True
+        Me.flpDesicoDataFormat.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.flpDesicoDataFormat.Controls.Add(Me.rbDesicoDataFormatHex)
+        Me.flpDesicoDataFormat.Controls.Add(Me.rbDesicoDataFormatBCD)
+        Me.flpDesicoDataFormat.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.flpDesicoDataFormat.Location = New System.Drawing.Point(168, 3)
+        Me.flpDesicoDataFormat.Name = "flpDesicoDataFormat"
+        Me.flpDesicoDataFormat.Size = New System.Drawing.Size(857, 26)
+        Me.flpDesicoDataFormat.TabIndex = 3
         '
-        'rbAlvinexDataFormatHex
+        'rbDesicoDataFormatHex
         '
-        Me.rbAlvinexDataFormatHex.AutoSize = True
-        Me.rbAlvinexDataFormatHex.Checked = True
-        Me.rbAlvinexDataFormatHex.Location = New System.Drawing.Point(3, 3)
-        Me.rbAlvinexDataFormatHex.Name = "rbAlvinexDataFormatHex"
-        Me.rbAlvinexDataFormatHex.Size = New System.Drawing.Size(98, 20)
-        Me.rbAlvinexDataFormatHex.TabIndex = 0
-        Me.rbAlvinexDataFormatHex.TabStop = True
-        Me.rbAlvinexDataFormatHex.Text = "Hex (Binary)"
-        Me.rbAlvinexDataFormatHex.UseVisualStyleBackColor = True
+        Me.rbDesicoDataFormatHex.AutoSize = True
+        Me.rbDesicoDataFormatHex.Checked = True
+        Me.rbDesicoDataFormatHex.Location = New System.Drawing.Point(3, 3)
+        Me.rbDesicoDataFormatHex.Name = "rbDesicoDataFormatHex"
+        Me.rbDesicoDataFormatHex.Size = New System.Drawing.Size(98, 20)
+        Me.rbDesicoDataFormatHex.TabIndex = 0
+        Me.rbDesicoDataFormatHex.TabStop = True
+        Me.rbDesicoDataFormatHex.Text = "Hex (Binary)"
+        Me.rbDesicoDataFormatHex.UseVisualStyleBackColor = True
         '
-        'rbAlvinexDataFormatBCD
+        'rbDesicoDataFormatBCD
         '
-        Me.rbAlvinexDataFormatBCD.AutoSize = True
-        Me.rbAlvinexDataFormatBCD.Location = New System.Drawing.Point(107, 3)
-        Me.rbAlvinexDataFormatBCD.Name = "rbAlvinexDataFormatBCD"
-        Me.rbAlvinexDataFormatBCD.Size = New System.Drawing.Size(53, 20)
-        Me.rbAlvinexDataFormatBCD.TabIndex = 1
-        Me.rbAlvinexDataFormatBCD.Text = "BCD"
-        Me.rbAlvinexDataFormatBCD.UseVisualStyleBackColor = True
+        Me.rbDesicoDataFormatBCD.AutoSize = True
+        Me.rbDesicoDataFormatBCD.Location = New System.Drawing.Point(107, 3)
+        Me.rbDesicoDataFormatBCD.Name = "rbDesicoDataFormatBCD"
+        Me.rbDesicoDataFormatBCD.Size = New System.Drawing.Size(53, 20)
+        Me.rbDesicoDataFormatBCD.TabIndex = 1
+        Me.rbDesicoDataFormatBCD.Text = "BCD"
+        Me.rbDesicoDataFormatBCD.UseVisualStyleBackColor = True
         '
-        'cboAlvinexDataOffset
+        'cboDesicoDataOffset
         '
-        Me.cboAlvinexDataOffset.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboAlvinexDataOffset.FormattingEnabled = True
-        Me.cboAlvinexDataOffset.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15"})
-        Me.cboAlvinexDataOffset.Location = New System.Drawing.Point(168, 35)
-        Me.cboAlvinexDataOffset.Name = "cboAlvinexDataOffset"
-        Me.cboAlvinexDataOffset.Size = New System.Drawing.Size(82, 24)
-        Me.cboAlvinexDataOffset.TabIndex = 4
+        Me.cboDesicoDataOffset.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDesicoDataOffset.FormattingEnabled = True
+        Me.cboDesicoDataOffset.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15"})
+        Me.cboDesicoDataOffset.Location = New System.Drawing.Point(168, 35)
+        Me.cboDesicoDataOffset.Name = "cboDesicoDataOffset"
+        Me.cboDesicoDataOffset.Size = New System.Drawing.Size(82, 24)
+        Me.cboDesicoDataOffset.TabIndex = 4
         '
         'TabPageTemplates
         '

@@ -390,7 +390,7 @@ Partial Public Class frmMTPAD_GEN2
         End If
     End Sub
 
-    Private Sub btnAlvinexConfigure_Click(sender As Object, e As EventArgs) Handles btnAlvinexConfigure.Click
+    Private Sub btnAlvinexConfigure_Click(sender As Object, e As EventArgs) Handles btnDesicoConfigure.Click
         Try
             ' If not yet connected, this connects first.
             If btnConnectToDevice.Text = connectToDeviceText Then
@@ -400,10 +400,10 @@ Partial Public Class frmMTPAD_GEN2
             ' Only bytes 15..18 of the 32-byte block are set; the rest stay 0. Byte 17 is the
             ' index + 1, so the first item sends 1.
             Dim bytesAlvinexConfig(31) As Byte
-            If rbAlvinexDataFormatBCD.Checked Then bytesAlvinexConfig(15) = 1
-            bytesAlvinexConfig(16) = cboAlvinexDataOffset.SelectedIndex
-            bytesAlvinexConfig(17) = cboAlvinexDataLength.SelectedIndex + 1
-            If rbAlvinexLSB.Checked Then bytesAlvinexConfig(18) = 1
+            If rbDesicoDataFormatBCD.Checked Then bytesAlvinexConfig(15) = 1
+            bytesAlvinexConfig(16) = cboDesicoDataOffset.SelectedIndex
+            bytesAlvinexConfig(17) = cboDesicoDataLength.SelectedIndex + 1
+            If rbDesicoLSB.Checked Then bytesAlvinexConfig(18) = 1
             Dim message As List(Of Byte)
             ' This runs once, for block 0, and iBlock * &H20 picks that block's 32-byte window.
             For iBlock As Byte = 0 To 0

@@ -220,7 +220,7 @@ Partial Public Class frmMTPAD_GEN2
             Case "Disconnect device"
                 btnConnectToDevice.Text = connectToDeviceText
                 LabelDeviceInfo.Text = ""
-                lblAlvinexDeviceInfo.Text = ""
+                lblDesicoDeviceInfo.Text = ""
                 Try
                     DisplayConnectionState(False)
                     comPort.Close()

@@ -569,7 +569,7 @@ Partial Public Class frmMTPAD_GEN2
     End Function
 
     Private Sub LabelDeviceInfo_TextChanged(sender As Object, e As EventArgs) Handles LabelDeviceInfo.TextChanged
-        lblAlvinexDeviceInfo.Text = LabelDeviceInfo.Text
+        lblDesicoDeviceInfo.Text = LabelDeviceInfo.Text
     End Sub
 
     Public Sub USBEventHandler(ByVal sender As Object, ByVal e As USBEventArgs)

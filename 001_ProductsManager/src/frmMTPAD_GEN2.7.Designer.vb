@@ -37,15 +37,15 @@ Partial Class frmMTPAD_GEN2
     Friend WithEvents tlpRed As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents tlpBackcolor As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents TabAlvinex As TabPage
-    Friend WithEvents tlpAlvinexConfiguration As TableLayoutPanel
-    Friend WithEvents cboAlvinexDataLength As ComboBox
-    Friend WithEvents lblAlvinexDataFormat As Label
-    Friend WithEvents lblAlvinexDataLength As Label
-    Friend WithEvents lblAlvinexDataOffset As Label
-    Friend WithEvents flpAlvinexDataFormat As FlowLayoutPanel
-    Friend WithEvents rbAlvinexDataFormatHex As RadioButton
-    Friend WithEvents rbAlvinexDataFormatBCD As RadioButton
-    Friend WithEvents cboAlvinexDataOffset As ComboBox
-    Friend WithEvents btnAlvinexConfigure As MaterialSkin.Controls.MaterialButton
+    Friend WithEvents TabDesico As TabPage
+    Friend WithEvents tlpDesicoConfiguration As TableLayoutPanel
+    Friend WithEvents cboDesicoDataLength As ComboBox
+    Friend WithEvents lblDesicoDataFormat As Label
+    Friend WithEvents lblDesicoDataLength As Label
+    Friend WithEvents lblDesicoDataOffset As Label
+    Friend WithEvents flpDesicoDataFormat As FlowLayoutPanel
+    Friend WithEvents rbDesicoDataFormatHex As RadioButton
+    Friend WithEvents rbDesicoDataFormatBCD As RadioButton
+    Friend WithEvents cboDesicoDataOffset As ComboBox
+    Friend WithEvents btnDesicoConfigure As MaterialSkin.Controls.MaterialButton
 End Class

@@ -13,14 +13,14 @@ Partial Public Class frmMTPAD_GEN2
 #Region "WIEGAND CARD FORMATS LIST"
 
 #End Region
-    Friend WithEvents lblAlvinexDeviceInfo As Label
+    Friend WithEvents lblDesicoDeviceInfo As Label
     Friend WithEvents btnCreateConfigCard As MaterialSkin.Controls.MaterialButton
     Friend WithEvents lblUSBReader As Label
     Friend WithEvents lblAboutDesktopReader As Label
     Friend WithEvents lblUseDesfireCard As Label
     Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel
-    Friend WithEvents rbAlvinexMSB As RadioButton
-    Friend WithEvents rbAlvinexLSB As RadioButton
+    Friend WithEvents rbDesicoMSB As RadioButton
+    Friend WithEvents rbDesicoLSB As RadioButton
     Friend WithEvents Label1 As Label
     Friend WithEvents Label10 As Label
     Friend WithEvents btnEraseConfigCard As MaterialSkin.Controls.MaterialButton

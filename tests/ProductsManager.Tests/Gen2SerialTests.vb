@@ -342,18 +342,18 @@ Public Class Gen2SerialTests
             UI.Run(Sub()
                        Dim w = Open("LPDO20")
                        Assert.DoesNotContain(w.TabpageBasic, w.TabDeviceConfiguration.TabPages.Cast(Of TabPage))
-                       w.rbAlvinexDataFormatBCD.Checked = True
-                       w.cboAlvinexDataOffset.SelectedIndex = 3
-                       w.cboAlvinexDataLength.SelectedIndex = 5
-                       w.rbAlvinexLSB.Checked = True
+                       w.rbDesicoDataFormatBCD.Checked = True
+                       w.cboDesicoDataOffset.SelectedIndex = 3
+                       w.cboDesicoDataLength.SelectedIndex = 5
+                       w.rbDesicoLSB.Checked = True
                        UI.Answer(UI.Click("OK"))
-                       Press(w.btnAlvinexConfigure)
+                       Press(w.btnDesicoConfigure)
                        Assert.Equal({"Send configuration to device done."}, Texts)
                        Assert.Equal({"connect status=00", "write-block block=0 status=00", "save status=00"}, Frames(dev))
                        Dim block = dev.Kept("config.bin").Take(32).ToArray
                        Assert.Equal(New Byte() {1, 3, 6, 1}, block.Skip(15).Take(4))
                        Assert.Equal(4, block.Count(Function(b) b <> 0))
-                       Assert.EndsWith("Address: 24-05-17-00001", w.lblAlvinexDeviceInfo.Text)
+                       Assert.EndsWith("Address: 24-05-17-00001", w.lblDesicoDeviceInfo.Text)
                    End Sub)
         End Using
     End Sub
