@@ -386,7 +386,7 @@ Partial Public Class frmMTPAD_GEN2
         If Not DirectCast(sender, ComboBox).DroppedDown Then
             ' The wheel is ignored while the list is closed, so scrolling the form does not change
             ' a selection.
-            CType(e, HandledMouseEventArgs).Handled = True
+            If TypeOf e Is HandledMouseEventArgs Then CType(e, HandledMouseEventArgs).Handled = True
         End If
     End Sub
 

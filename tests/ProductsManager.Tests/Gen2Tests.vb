@@ -224,6 +224,18 @@ Public Class Gen2Tests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MouseWheelOverAClosedListKeepsTheWindowOpen()
+        UI.Run(Sub()
+                   Dim g = OpenGen2()
+                   ' Mono raises the wheel with a plain MouseEventArgs, not a HandledMouseEventArgs.
+                   GetType(Control).GetMethod("OnMouseWheel", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                       Invoke(g.ComboBoxMode, {New MouseEventArgs(MouseButtons.None, 0, 5, 5, -120)})
+                   Assert.False(g.IsDisposed)
+                   Assert.Contains(g, Application.OpenForms.Cast(Of Form))
+               End Sub)
+    End Sub
+
     Friend Shared Function CardWiegand(g As frmMTPAD_GEN2) As ComboBox
         Return UI.Descendants(g).OfType(Of ComboBox).First(Function(c) c.Name = "ComboBoxCardWiegand")
     End Function
