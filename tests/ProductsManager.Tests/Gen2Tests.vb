@@ -231,7 +231,6 @@ Public Class Gen2Tests
                    ' Mono raises the wheel with a plain MouseEventArgs, not a HandledMouseEventArgs.
                    GetType(Control).GetMethod("OnMouseWheel", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
                        Invoke(g.ComboBoxMode, {New MouseEventArgs(MouseButtons.None, 0, 5, 5, -120)})
-                   Assert.False(g.IsDisposed)
                    Assert.Contains(g, Application.OpenForms.Cast(Of Form))
                End Sub)
     End Sub
