@@ -24,7 +24,7 @@ Public Class PROX_USB_XS
 #Region "Variables"
     ''' <summary>
     ''' Both watchers raise EventArrived on a WMI thread, not the UI thread, which is why
-    ''' displayports changes the form only through frmPM.Invoke.
+    ''' displayports changes the form only through frmPM.BeginInvoke.
     ''' </summary>
     Private WithEvents ArrivalWatcher As ManagementEventWatcher
     Private WithEvents RemovalWatcher As ManagementEventWatcher
@@ -37,6 +37,7 @@ Public Class PROX_USB_XS
     Private comPort As SerialPort
     Private frmPM As frmMTPAD_GEN2
     Private disposedValue As Boolean
+    Private ReadOnly portLock As New Object
 #End Region
 
     Public Sub New(ByRef frmX As frmMTPAD_GEN2)
@@ -74,6 +75,9 @@ Public Class PROX_USB_XS
                 ' frmPM.
                 ArrivalWatcher.Stop()
                 RemovalWatcher.Stop()
+                ArrivalWatcher.Dispose()
+                RemovalWatcher.Dispose()
+                comPort.Dispose()
             End If
 
         End If
@@ -86,6 +90,7 @@ Public Class PROX_USB_XS
     End Sub
 
     Public Sub displayports()
+        SyncLock portLock
         Try
             Dim readerName As String = ""
             Dim System_Devices = New ManagementObjectSearcher("root\cimv2", "SELECT * FROM Win32_SerialPort").Get
@@ -106,7 +111,7 @@ Public Class PROX_USB_XS
             ' reader buttons and clears the label.
             If USBComPort <> readerName Then
                 USBComPort = readerName
-                frmPM.Invoke(Sub()
+                frmPM.BeginInvoke(Sub()
                                  Dim r As Boolean = readerName <> ""
                                  frmPM.lblUSBReader.Enabled = r
                                  frmPM.btnCreateConfigCard.Enabled = r
@@ -117,6 +122,7 @@ Public Class PROX_USB_XS
         Catch ex As Exception
 
         End Try
+        End SyncLock
 
     End Sub
     Private Sub w_EventArrived(sender As Object, e As EventArrivedEventArgs) Handles ArrivalWatcher.EventArrived, RemovalWatcher.EventArrived
@@ -138,6 +144,7 @@ Public Class PROX_USB_XS
         Try
 
             'Check if the desktop reader was disconnected
+            If comPort IsNot Nothing AndAlso comPort.IsOpen AndAlso comPort.PortName <> USBComPort Then comPort.Close()
             If comPort Is Nothing OrElse Not comPort.IsOpen Then
                 ' PortName is assigned only while the port is closed, so a changed USBComPort
                 ' takes effect at the next open here. An empty USBComPort makes Open throw, which
@@ -180,7 +187,7 @@ Public Class PROX_USB_XS
                 ' error code, then the rest of the reply. The CRC is read separately.
                 Dim rxMessage(lengthByte) As Byte
                 rxMessage(0) = CByte(lengthByte)
-                comPort.Read(rxMessage, 1, lengthByte)
+                ReadAll(rxMessage, 1, lengthByte)
                 Dim command2 As Byte = rxMessage(1)
                 If command <> command2 Then
                     MsgBox($"Wrong command: {command2}")
@@ -196,7 +203,7 @@ Public Class PROX_USB_XS
                         Dim CRC(1) As Byte
                         ' The CRC is read only on this path. For other error codes it stays in the
                         ' input buffer until the next send discards it.
-                        comPort.Read(CRC, 0, 2)
+                        ReadAll(CRC, 0, 2)
 
                         If BitConverter.ToUInt16(CRC, 0) <> BitConverter.ToUInt16(fnCRC(rxMessage, 0, 0), 0) Then
                             MsgBox("CRC error")
@@ -225,6 +232,14 @@ Public Class PROX_USB_XS
         Return Nothing
 
     End Function
+
+    Private Sub ReadAll(target() As Byte, offset As Integer, count As Integer)
+        While count > 0
+            Dim n As Integer = comPort.Read(target, offset, count)
+            offset += n
+            count -= n
+        End While
+    End Sub
 
     ''' <summary>
     ''' Codes arrive at index 2 of rxMessage. Only OK and ERR_APP_EXISTS let ExchangeMessagePROX2

@@ -43,6 +43,10 @@ Namespace System.Management
             End If
         End Sub
 
+        Public Sub Dispose()
+            [Stop]()
+        End Sub
+
         Private Sub Poll(state As Object)
             Dim ports = IO.Ports.SerialPort.GetPortNames()
             Dim arrived = ports.Except(knownPorts).Any()
