@@ -78,7 +78,15 @@ Public Class frmEncryption
         End If
         ' Base-16 parse of at most 6 hex digits, so the largest value, FFFFFF, is 16777215 and
         ' fits Int32. A generated ID of "000000" is also caught here.
-        If Convert.ToInt32(txtApplicationID.Text, 16) = 0 Then
+        Dim appIdValue As Integer
+        Try
+            appIdValue = Convert.ToInt32(txtApplicationID.Text, 16)
+        Catch ex As FormatException
+            MessageBox.Show("Application ID must be a hexadecimal number (0-9 and A to F)!", "New encryption", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            txtApplicationID.Focus()
+            Exit Sub
+        End Try
+        If appIdValue = 0 Then
             MessageBox.Show("Application ID cannot be 0!", "New encryption", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
