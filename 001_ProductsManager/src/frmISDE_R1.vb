@@ -288,6 +288,7 @@ Public Class frmISDE_R1
                             Me.Cursor = Cursors.Default
                             MsgBox("Update canceled!")
                             btnUpdate.Text = "Update firmware"
+                            ClosePortDependFromConnectButton()
                             Exit Sub
                         End If
                     Loop While tmrFirmwareUpdate.Enabled = True AndAlso comPort.BytesToRead < Protocol.SearchForDeviceResponseSize
@@ -309,6 +310,7 @@ Public Class frmISDE_R1
                             Me.Cursor = Cursors.Default
                             MsgBox("Update failed!" & vbNewLine & "Incorrect product code - " & ReadBytes(1).ToString & "." & ReadBytes(2).ToString)
                             btnUpdate.Text = "Update firmware"
+                            ClosePortDependFromConnectButton()
                             Exit Sub
                         End If
 
@@ -413,6 +415,7 @@ Public Class frmISDE_R1
                                 MsgBox("Update failed!" & vbNewLine &
                                        "Incorrect response for data block " & CurrentFileLocation.ToString & "." & vbNewLine & Join(Array.ConvertAll(Of Byte, String)(ReadBytes, Function(x) Hex(x).ToString), ", "))
                                 btnUpdate.Text = "Update firmware"
+                                ClosePortDependFromConnectButton()
                                 Exit Sub
                             Else
                                 'check If Canceled
@@ -420,6 +423,7 @@ Public Class frmISDE_R1
                                     Me.Cursor = Cursors.Default
                                     MsgBox("Update canceled!")
                                     btnUpdate.Text = "Update firmware"
+                                    ClosePortDependFromConnectButton()
                                     Exit Sub
                                 End If
                             End If
@@ -567,6 +571,7 @@ Public Class frmISDE_R1
                             Dim RecievedCrc As UInt16 = BitConverter.ToUInt16(ReadBytes, Protocol.SearchForDeviceResponseSize + 2)
                             If RecievedCrc <> BitConverter.ToUInt16(fnCRC(ReadBytes.ToList, 1, Protocol.SearchForDeviceResponseSize + 1), 0) Then
                                 btnConnectToDevice.Text = connectToDeviceText
+                                Exit Try
                             End If
 
                             ' The product code is read from bytes 11 and 12, least significant
@@ -601,8 +606,8 @@ Public Class frmISDE_R1
                 Catch ex As Exception
                     MsgBox(DateAndTime.Now.TimeOfDay.ToString & " " & System.Reflection.MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
                 End Try
-                ' This point is reached after all polls fail or after an exception, and either way
-                ' the port is closed.
+                ' This point is reached after all polls fail, after a reply with a bad CRC or after
+                ' an exception, and either way the port is closed.
                 Try
                     comPort.Close()
                 Catch ex As Exception
@@ -820,6 +825,7 @@ Public Class frmISDE_R1
                 Else
                     MsgBox("No response from device for block ")
                 End If
+                Exit Sub
             End If
 
             tmrFirmwareUpdate.Enabled = True
@@ -836,12 +842,14 @@ Public Class frmISDE_R1
                 Dim RecievedCrc As UInt16 = BitConverter.ToUInt16(ReadBytes, 40)
                 If RecievedCrc <> BitConverter.ToUInt16(fnCRC(ReadBytes.ToList, 1, 39), 0) Then
                     MsgBox("CRC error, block ")
+                    Exit Sub
                 End If
 
                 Buffer.BlockCopy(ReadBytes, 8, OtherData, 0, 32)
 
             Else
                 MsgBox($"Incoplete response from device, received {comPort.BytesToRead + 11} bytes for block ")
+                Exit Sub
 
             End If
             DisplaySetting(OtherData)
