@@ -164,7 +164,7 @@ Partial Public Class frmMTPAD_GEN2
 
                     ' A status reply is 11 bytes: address at 1-4, status at 7 (0 means success),
                     ' extra code at 8, and the CRC at 9-10 read as a UInt16.
-                    If comPort.BytesToRead >= 10 Then
+                    If comPort.BytesToRead > 10 Then
                         Dim fwbuffer(10) As Byte
                         comPort.Read(fwbuffer, 0, 11)
                         Dim response As UInt16 = BitConverter.ToUInt16(fwbuffer, 9)
@@ -190,7 +190,8 @@ Partial Public Class frmMTPAD_GEN2
                     MsgBox("Password is reseted")
                     ClosePortDependFromConnectButton()
                 Catch ex As Exception
-
+                    MsgBox(Now.TimeOfDay.ToString() & " " & System.Reflection.MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
+                    ClosePortDependFromConnectButton()
                 End Try
             End If
 
@@ -323,7 +324,9 @@ Partial Public Class frmMTPAD_GEN2
                     Dim response As UInt16 = BitConverter.ToUInt16(fwbuffer, 13)
 
                     If response <> BitConverter.ToUInt16(fnCRC(fwbuffer.ToList(), 1, 12), 0) Then
+                        MsgBox("CRC error")
                         btnConnectToDevice.Text = connectToDeviceText
+                        Return True
                     End If
                     ' The product code is read low byte first from 11-12, so 11 = 0x0B and 12 =
                     ' 0x00 give 11.
@@ -542,8 +545,10 @@ Partial Public Class frmMTPAD_GEN2
                     End If
                 ElseIf comPort.BytesToRead > 0 Then
                     MsgBox($"Incoplete response from device, received {comPort.BytesToRead} bytes for block {block}")
+                    Return
                 Else
                     MsgBox($"No response from device for block {block}")
+                    Return
                 End If
 
                 tmrFirmwareUpdate.Enabled = True
@@ -561,6 +566,7 @@ Partial Public Class frmMTPAD_GEN2
                     Dim crcDevice As UInt16 = BitConverter.ToUInt16(response, 40)
                     If crcDevice <> BitConverter.ToUInt16(fnCRC(response.ToList(), 1, 39), 0) Then
                         MsgBox($"CRC error, block {block}")
+                        Return
                     End If
 
                     ' Block n fills settingArray from n*32. For example, block 4 fills bytes
@@ -568,6 +574,7 @@ Partial Public Class frmMTPAD_GEN2
                     Buffer.BlockCopy(response, 8, settingArray, block * 32, 32)
                 Else
                     MsgBox($"Incoplete response from device, received {comPort.BytesToRead + 11} bytes for block {block}")
+                    Return
                 End If
             Next
             DisplaySetting(settingArray)
