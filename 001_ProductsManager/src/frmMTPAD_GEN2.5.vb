@@ -78,7 +78,7 @@ Partial Public Class frmMTPAD_GEN2
             Dim indexEnd As Integer = Array.FindIndex(fileReader, Function(s As String) s = "<Description End>")
             If indexStart < indexEnd Then
                 For bb As Integer = indexStart To indexEnd - 1
-                    txtTemplateDesc.AppendText(fileReader(bb) & Chr(10))
+                    txtTemplateDesc.AppendText(fileReader(bb) & vbNewLine)
                 Next
             End If
 
@@ -151,8 +151,10 @@ Partial Public Class frmMTPAD_GEN2
                 End Select
             End If
 
+            Dim templateName As String = InputBox("Enter template name")
+            If templateName.Length = 0 Then Exit Sub
             Dim pathString As String
-            pathString = String.Format("{0}Templates\", ProductFolder) & InputBox("Enter template name") & ".template"
+            pathString = String.Format("{0}Templates\", ProductFolder) & templateName & ".template"
 
             If File.Exists(pathString) Then
                 MsgBox("Template with the same name already exists!")
@@ -259,7 +261,7 @@ Partial Public Class frmMTPAD_GEN2
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(String.Format("Delete failed!{0}{0}{1}", vbNewLine, ex.Message), "Delete encryption", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -268,7 +270,7 @@ Partial Public Class frmMTPAD_GEN2
             If ComboEncryptions.Text = "" Then Exit Sub
 
             Dim dlg As New SaveFileDialog With {
-                .Filter = String.Format("Export file|.{0}", EncryptExportExtension),
+                .Filter = String.Format("Export file|*.{0}", EncryptExportExtension),
                 .Title = btnExportEncryption.Text,
                 .FileName = String.Format("{0}.{1}", ComboEncryptions.Text, EncryptExportExtension)
             }
