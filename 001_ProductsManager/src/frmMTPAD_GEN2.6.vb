@@ -106,9 +106,9 @@ Partial Public Class frmMTPAD_GEN2
         'OSDP
         settingsarray(32) = ComboBoxOSDPSpeed.SelectedIndex
         settingsarray(33) = ComboBoxOSDPAddress.SelectedIndex
-        ' * matches any run of characters, so this only asks for two hyphens. Each part is then
-        ' parsed as hex, and only the first three bytes are copied.
-        If txtVendorID.Text Like "**-**-**" Then
+        ' * matches any run of characters, so the pattern only asks for two hyphens. Each part must
+        ' also parse as hex, and only the first three bytes are copied.
+        If txtVendorID.Text Like "**-**-**" AndAlso IsHexByteParts(Split(txtVendorID.Text, "-")) Then
         Else
             txtVendorID.Text = "E4-1E-0A"
             MessageBox.Show(String.Format("{0} value is incorrect! Default value will be used (E4-1E-0A)", lblVendorID.Text))

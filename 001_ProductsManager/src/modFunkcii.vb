@@ -24,6 +24,16 @@ Friend Module modFunkcii
         Return BitConverter.GetBytes(crc)
     End Function
 
+    ''' <summary>True when every part parses as one hexadecimal byte.</summary>
+    Friend Function IsHexByteParts(parts As String()) As Boolean
+        Try
+            Array.ConvertAll(parts, Function(x) Convert.ToByte(x, 16))
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
     ''' <summary>"0A1b..." to bytes, two hex digits a byte.</summary>
     <Extension()>
     Friend Function HexStringToByteArray(hex As String) As Byte()
