@@ -117,6 +117,7 @@ Public Class frmMTPX_OSDP_EH_259
         Cursor = Cursors.Default
         btnUpdate.Text = buttonupdatetext
         btnUpdate.Enabled = True
+        btnSendConfig.Enabled = True
     End Sub
 
     Public Sub UpdateF()
@@ -130,8 +131,10 @@ Public Class frmMTPX_OSDP_EH_259
         Cursor = Cursors.WaitCursor
         OtkaziUpdate = False
         btnUpdate.Text = "Cancel"
+        btnSendConfig.Enabled = False
         Try
             If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
+                If comPort.IsOpen Then comPort.Close()
                 comPort.PortName = comboPorts.Text
                 comPort.Open()
             End If
@@ -224,7 +227,8 @@ Public Class frmMTPX_OSDP_EH_259
                                     Buffer.BlockCopy(BitConverter.GetBytes(CUInt(&H4000 + i / 2 - &H80)), 0, DataToSend, 5, 4)
                             End Select
                         End If
-                        Buffer.BlockCopy(allread, i, DataToSend, 9, 64)
+                        If allread.Length - i < 64 Then Array.Clear(DataToSend, 9, 64)
+                        Buffer.BlockCopy(allread, i, DataToSend, 9, Math.Min(64, allread.Length - i))
                         ' The CRC covers the address and the data, so it must be recomputed after
                         ' both are in the frame.
                         Buffer.BlockCopy(fnCRC(DataToSend.ToList, 1, 72), 0, DataToSend, 73, 2)
@@ -295,6 +299,7 @@ Public Class frmMTPX_OSDP_EH_259
         btnSendConfig.Text = "Cancel"
         Try
             If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
+                If comPort.IsOpen Then comPort.Close()
                 comPort.PortName = comboPorts.Text
                 comPort.Open()
             End If
