@@ -12,10 +12,14 @@ Public Class frmMTPX_RS_MF
 
     Private Sub frmDisplayModule_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            ' A missing manual or history file jumps to the Catch, so the firmware list stays
-            ' empty.
-            txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
-            txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+            ' A missing manual or history file is reported, and the firmware list is still
+            ' filled.
+            Try
+                txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
+                txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+            Catch exLoad As Exception
+                MsgBox(exLoad.Message)
+            End Try
             Dim LastSorted() As String = System.IO.Directory.GetFiles($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhb", IO.SearchOption.TopDirectoryOnly)
             For Each line As String In LastSorted
                 ' Keeps only the text after the last "v" without ".xhb", for example
@@ -150,6 +154,7 @@ Public Class frmMTPX_RS_MF
                         End If
                     End If
                 Next
+                MsgBox("Update failed!" & vbCrLf & "No response from device.")
             Catch ex As Exception
                 MsgBox(Now.TimeOfDay.ToString & " " & System.Reflection.MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
             End Try
