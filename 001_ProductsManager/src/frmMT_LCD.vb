@@ -170,6 +170,7 @@ Partial Public Class frmMT_LCD
 
         Try
             If comboPorts.Text <> comPort.PortName OrElse comPort.IsOpen = False Then
+                If comPort.IsOpen Then comPort.Close()
                 comPort.PortName = comboPorts.Text
                 comPort.Open()
             End If
@@ -292,8 +293,7 @@ Partial Public Class frmMT_LCD
 
         Try
 
-            Dim bmp As New Bitmap(128, 160)
-            Using g = Graphics.FromImage(bmp)
+            Using bmp As New Bitmap(128, 160), g = Graphics.FromImage(bmp)
 
                 ' Scales the logo to 128x160 whatever its own size.
                 g.DrawImage(panelLogo.BackgroundImage, 0, 0, 128, 160)
@@ -467,6 +467,7 @@ Partial Public Class frmMT_LCD
         Try
 
             If comboPorts.Text <> comPort.PortName OrElse comPort.IsOpen = False Then
+                If comPort.IsOpen Then comPort.Close()
                 comPort.PortName = comboPorts.Text
                 comPort.Open()
             End If
