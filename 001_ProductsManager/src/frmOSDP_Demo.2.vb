@@ -42,10 +42,10 @@ Partial Public Class frmOSDP_Demo
         If m.Msg = WM_DEVICECHANGE Then
             If m.WParam.ToInt32() = DBT_DEVICEARRIVAL Then
                 comboPorts_DropDown(Nothing, Nothing)
-                ' After a replug, this reselects the port that was last used. FindString matches
-                ' by prefix and returns -1 when no entry starts with the name, so a missing port
+                ' After a replug, this reselects the port that was last used. FindStringExact matches
+                ' the whole name and returns -1 when no entry has that name, so a missing port
                 ' leaves the selection alone.
-                Dim portIndex As Integer = comboPorts.FindString(comPort.PortName)
+                Dim portIndex As Integer = comboPorts.FindStringExact(comPort.PortName)
                 If portIndex > -1 Then
                     comboPorts.SelectedIndex = portIndex
                 End If
@@ -72,10 +72,6 @@ Partial Public Class frmOSDP_Demo
         InitializeComponent()
         ProductCode = _ProductCode
         Me.Text = frmMain.comboProducts.Text
-        ' Product code 79 in the selected device row hides the configuration tab.
-        If CByte(rowSelectedDevice("ProductCode")) = 79 Then
-            tabConfiguration.Visible = False
-        End If
 
         ComboBoxMode.SelectedIndex = 0
         ComboBoxEM400.SelectedIndex = 6
@@ -130,6 +126,12 @@ Partial Public Class frmOSDP_Demo
         ComboHeaderByte.SelectedIndex = 0
         ComboDataFormat.SelectedIndex = 0
         ComboTerminator.SelectedIndex = 0
+        ' Product code 79 in the selected device row hides the configuration tab. The tab leaves
+        ' the form only now, because the card list above binds its data through the form.
+        If CByte(rowSelectedDevice("ProductCode")) = 79 Then
+            tabConfiguration.Visible = False
+            tabConfiguration.Parent.Controls.Remove(tabConfiguration)
+        End If
     End Sub
 
 End Class
