@@ -65,6 +65,7 @@ Partial Public Class frmOSDP_Demo
             Try
 
                 If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
+                    If comPort.IsOpen Then comPort.Close()
                     comPort.PortName = comboPorts.Text
                     comPort.Open()
                 End If
@@ -372,6 +373,7 @@ Partial Public Class frmOSDP_Demo
                 Try
 
                     If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
+                        If comPort.IsOpen Then comPort.Close()
                         comPort.PortName = comboPorts.Text
                         comPort.Open()
                     End If
@@ -426,7 +428,10 @@ Partial Public Class frmOSDP_Demo
                             Dim ChkSumRx As UShort = BitConverter.ToUInt16(bReadBuf, 13)
                             Dim ChkSumTx As UShort = BitConverter.ToUInt16(fnCRC(bReadBuf.ToList, 1, 12), 0)
                             If (ChkSumRx <> ChkSumTx) Then
+                                Me.Cursor = Cursors.Default
+                                MsgBox("Connect is canceled!" & vbCrLf & "CRC error in response")
                                 btnConnectToDevice.Text = "Connect to device"
+                                Exit Sub
                             End If
 
                             Dim DevProdCode As UShort = BitConverter.ToUInt16(bReadBuf, 11)
