@@ -679,7 +679,7 @@ Partial Class frmOSDP_Demo
         Me.ComboBoxEM400.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.ComboBoxEM400.FormattingEnabled = True
         Me.ComboBoxEM400.ImeMode = System.Windows.Forms.ImeMode.[On]
-        Me.ComboBoxEM400.Items.AddRange(New Object() {"125.00 KHz", "126. 98 KHz", "126.98 KHz", "128.00 KHz", "129.00 KHz", "130.00 KHz", "131.10 KHz", "132.23 KHz", "133.33 KHz", "134.45 KHz"})
+        Me.ComboBoxEM400.Items.AddRange(New Object() {"125.00 KHz", "125.98 KHz", "126.98 KHz", "128.00 KHz", "129.00 KHz", "130.00 KHz", "131.10 KHz", "132.23 KHz", "133.33 KHz", "134.45 KHz"})
         Me.ComboBoxEM400.Location = New System.Drawing.Point(128, 3)
         Me.ComboBoxEM400.Name = "ComboBoxEM400"
         Me.ComboBoxEM400.Size = New System.Drawing.Size(121, 24)
