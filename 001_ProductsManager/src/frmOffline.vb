@@ -128,10 +128,11 @@ Public Class frmOffline
                 ' step with the search pattern and parsing above.
                 .Arguments = String.Format("""{0}\Products\{1}\p{2}_v{3}.ehx""", My.Application.Info.DirectoryPath, ProductCode, ProductCode, comboFirmware.Text)
             End With
-            Dim p As Process = Process.Start(startInfo)
-            p.WaitForInputIdle()
-            ' This runs on the UI thread, so the form does not respond until the tool exits.
-            p.WaitForExit()
+            Using p As Process = Process.Start(startInfo)
+                p.WaitForInputIdle()
+                ' This runs on the UI thread, so the form does not respond until the tool exits.
+                p.WaitForExit()
+            End Using
 
         Catch ex As Exception
             MsgBox(MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
