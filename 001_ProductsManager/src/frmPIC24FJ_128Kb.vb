@@ -13,9 +13,13 @@ Public Class frmPIC24FJ_128Kb
     Private Sub frmDisplayModule_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
-            ' One Try covers all loading, so a missing file skips the loads after it.
+            ' A missing text file skips the loads after it in this Try, but not the firmware list.
             txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
             txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
 
             For Each value As String In System.IO.Directory.GetFiles($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhb", System.IO.SearchOption.TopDirectoryOnly)
                 ' Keeps the text after the last "v" minus ".xhb", so "p12_v1.3.xhb" lists as
@@ -39,6 +43,7 @@ Public Class frmPIC24FJ_128Kb
             Try
                 'OTVORI SERIJSKI STRUJNI PORT
                 If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
+                    If comPort.IsOpen Then comPort.Close()
                     comPort.PortName = comboPorts.Text
                     comPort.Open()
                 End If
