@@ -53,6 +53,7 @@ Public Class frmPIC24FJ_128Kb_xhc
             Try
                 If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
 
+                    If comPort.IsOpen Then comPort.Close()
                     comPort.PortName = comboPorts.Text
                     comPort.Open()
                 End If
