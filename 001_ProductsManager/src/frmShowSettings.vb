@@ -55,11 +55,11 @@ Public Class frmShowSettings
         ' The BLE power table depends on the mobile provider in byte 258, so that byte is read
         ' here before its own line.
         Select Case SettingList(258) = MobileIDProviders.Find(Function(x) x.Key = "Bitwards").Value
-            Case True : Setings &= $"{vbCrLf}BLE Power: {frmX.BLEPowersBitwards.Find(Function(kvp) kvp.Value = SettingList(17))}"
-            Case Else : Setings &= $"{vbCrLf}BLE Power: {frmX.BLEPowersXPR.Find(Function(kvp) kvp.Value = SettingList(17))}"
+            Case True : Setings &= $"{vbCrLf}BLE Power: {frmX.BLEPowersBitwards.Find(Function(kvp) kvp.Value = SettingList(17)).Key}"
+            Case Else : Setings &= $"{vbCrLf}BLE Power: {frmX.BLEPowersXPR.Find(Function(kvp) kvp.Value = SettingList(17)).Key}"
         End Select
-        Setings &= $"{vbCrLf}Barcode symbology: {frmX.BarcodeSymbology.Find(Function(kvp) kvp.Value = SettingList(18))}"
-        Setings &= $"{vbCrLf}Barcode mode: {frmX.QRModes.Find(Function(kvp) kvp.Value = SettingList(19))}"
+        Setings &= $"{vbCrLf}Barcode symbology: {frmX.BarcodeSymbology.Find(Function(kvp) kvp.Value = SettingList(18)).Key}"
+        Setings &= $"{vbCrLf}Barcode mode: {frmX.QRModes.Find(Function(kvp) kvp.Value = SettingList(19)).Key}"
         ' These two bits are inverted: a clear bit means encryption is enabled.
         Setings &= $"{vbCrLf}Enable DESFire encryption: {If((SettingList(20) And 1) = 0, "Yes", "No")}"
         Setings &= $"{vbCrLf}Enable Mifare Classic encryption: {If((SettingList(20) And 2) = 0, "Yes", "No")}"
