@@ -10,10 +10,14 @@ Public Class frmUSB
 
     Private Sub frmUSB_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            ' All three loads share one Try, so a missing manual or history file leaves the
-            ' firmware list empty.
+            ' The manual and history loads have their own Try, so a missing manual or history
+            ' file does not stop the firmware scan.
             txtManual.LoadFile(String.Format("{0}\Products\{1}\Manual.rtf", My.Application.Info.DirectoryPath, ProductCode))
             txtHistory.LoadFile(String.Format("{0}\Products\{1}\History.txt", My.Application.Info.DirectoryPath, ProductCode), RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
             Dim Listfw() As String = IO.Directory.GetFiles(String.Format("{0}\Products\{1}\", My.Application.Info.DirectoryPath, ProductCode), String.Format("p{0}_v*.xhc", ProductCode), IO.SearchOption.TopDirectoryOnly)
             For Each Item In Listfw
                 comboFirmware.Items.Add(Replace(Split(Item, "v").Last, ".xhc", ""))
