@@ -97,6 +97,7 @@ Public Class frmWS4StandardReaders
 
             If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
 
+                If comPort.IsOpen Then comPort.Close()
                 comPort.PortName = comboPorts.Text
                 comPort.Open()
 
