@@ -15,6 +15,10 @@ Public Class frmEX6
 
             txtManual.LoadFile(String.Format("{0}\Products\{1}\Manual.rtf", My.Application.Info.DirectoryPath, ProductCode))
             txtHistory.LoadFile(String.Format("{0}\Products\{1}\History.txt", My.Application.Info.DirectoryPath, ProductCode), RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
             Dim listaXHB As String() = System.IO.Directory.GetFiles(String.Format("{0}\Products\{1}\", My.Application.Info.DirectoryPath, ProductCode), String.Format("p{0}_v*.xhb", ProductCode), IO.SearchOption.TopDirectoryOnly)
             For Each s As String In listaXHB
                 comboFirmware.Items.Add(Replace(Split(s, "v").Last, ".xhb", ""))

@@ -193,13 +193,17 @@ Public Class frmISDE_R1
     End Sub
 
     ''' <summary>
-    ''' The files are read in order, and any exception ends the whole handler. A missing Manual.rtf
-    ''' or History.txt therefore also leaves the firmware and template lists empty.
+    ''' The files are read in order. A missing Manual.rtf or History.txt is reported and the
+    ''' firmware and template lists are still filled.
     ''' </summary>
     Private Sub frmDisplayModule_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
             txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
 
             Dim Files As String() = System.IO.Directory.GetFiles($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhc", IO.SearchOption.TopDirectoryOnly)
 

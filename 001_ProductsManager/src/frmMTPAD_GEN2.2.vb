@@ -332,8 +332,8 @@ Partial Public Class frmMTPAD_GEN2
 
     Private Sub frmDisplayModule_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
-        ' Any failure, such as a missing Manual.rtf, skips every later step in this block; the
-        ' code after Catch still runs.
+        ' A missing Manual.rtf or History.txt is reported, and the steps after it still run. Any
+        ' other failure skips every later step in its block; the code after Catch still runs.
         Try
 
             Select Case ReaderName
@@ -361,6 +361,10 @@ Partial Public Class frmMTPAD_GEN2
             ' Initialize the manual
             txtManual.LoadFile(String.Format("{0}Manual.rtf", ProductFolder))
             txtHistory.LoadFile(String.Format("{0}History.txt", ProductFolder), RichTextBoxStreamType.PlainText)
+        Catch err As Exception
+            MsgBox(err.Message)
+        End Try
+        Try
 
             For Each sFile In IO.Directory.GetFiles(String.Format("{0}", ProductFolder), String.Format("p{0}_v*.xhc", ProductCode), IO.SearchOption.TopDirectoryOnly)
                 ' Keeps the text after the last "v" minus the extension, so "p1234_v2.05.xhc"

@@ -45,8 +45,12 @@ Public Class frmMTPX_OSDP_EH_259
     End Sub
 
     Private Sub frmMTPX_OSDP_EH_259_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
-        txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+        Try
+            txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
+            txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
         For Each foundFile As String In IO.Directory.GetFiles(
                         $"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xha", IO.SearchOption.TopDirectoryOnly)
             ' This keeps the text after the last "v" without ".xha", so "p259_v1.04.xha" gives

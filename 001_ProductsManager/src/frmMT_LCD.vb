@@ -45,6 +45,10 @@ Partial Public Class frmMT_LCD
         Try
             txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
             txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
             For Each line As String In IO.Directory.GetFiles($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhb", IO.SearchOption.TopDirectoryOnly)
                 comboFirmware.Items.Add(Replace(Split(line, "v").Last, ".xhb", ""))
             Next

@@ -13,6 +13,10 @@ Partial Public Class frmOSDP_Demo
 
             txtManual.LoadFile(String.Format("{0}\Products\{1}\Manual.rtf", My.Application.Info.DirectoryPath, ProductCode))
             txtHistory.LoadFile(String.Format("{0}\Products\{1}\History.txt", My.Application.Info.DirectoryPath, ProductCode), RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
             For Each s As String In Directory.GetFiles(String.Format("{0}\Products\{1}\", My.Application.Info.DirectoryPath, ProductCode), String.Format("p{0}_v*.xhc", ProductCode), SearchOption.TopDirectoryOnly)
                 ' The version is the text after the last "v" in the path. For example,
                 ' p12_v1.3.xhc gives 1.3. btnUpdate_Click rebuilds the file name from this text,

@@ -26,6 +26,10 @@ Public Class frmOffline
             'Firmware information
             txtManual.LoadFile(String.Format("{0}\Products\{1}\Manual.rtf", My.Application.Info.DirectoryPath, ProductCode))
             txtHistory.LoadFile(String.Format("{0}\Products\{1}\History.txt", My.Application.Info.DirectoryPath, ProductCode), RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
             For Each file As String In IO.Directory.GetFiles(String.Format("{0}\Products\{1}\", My.Application.Info.DirectoryPath, ProductCode), String.Format("p{0}_v*.ehx", ProductCode), SearchOption.TopDirectoryOnly)
                 ' The version is the text after the last "v" in the full path with ".ehx" removed,
                 ' so "...\p12_v1.3.ehx" lists as "1.3". Any "v" inside the version text would cut

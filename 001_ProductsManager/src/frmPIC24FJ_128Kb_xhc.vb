@@ -17,6 +17,10 @@ Public Class frmPIC24FJ_128Kb_xhc
             txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
 
             txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
 
             For Each file As String In IO.Directory.GetFiles($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhc", IO.SearchOption.TopDirectoryOnly)
                 ' Keeps the text after the last "v", e.g. "p12_v1.3.xhc" gives "1.3". The file

@@ -20,6 +20,10 @@ Public Class frmRB0408
 
             txtManual.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Manual.rtf")
             txtHistory.LoadFile($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\History.txt", RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Try
             For Each file In Directory.GetFiles($"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\", $"p{ProductCode}_v*.xhc", SearchOption.TopDirectoryOnly)
                 comboFirmware.Items.Add(Replace((Split(file, "v").Last), ".xhc", ""))
             Next

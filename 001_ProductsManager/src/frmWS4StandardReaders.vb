@@ -17,8 +17,12 @@ Public Class frmWS4StandardReaders
 
     Private Sub frmMTPX_OSDP_EH_259_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        txtManual.LoadFile(String.Format("{0}\Products\{1} - WS4\Manual.rtf", My.Application.Info.DirectoryPath, ProductCode))
-        txtHistory.LoadFile(String.Format("{0}\Products\{1} - WS4\History.txt", My.Application.Info.DirectoryPath, ProductCode), RichTextBoxStreamType.PlainText)
+        Try
+            txtManual.LoadFile(String.Format("{0}\Products\{1} - WS4\Manual.rtf", My.Application.Info.DirectoryPath, ProductCode))
+            txtHistory.LoadFile(String.Format("{0}\Products\{1} - WS4\History.txt", My.Application.Info.DirectoryPath, ProductCode), RichTextBoxStreamType.PlainText)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
 
         For Each a As String In IO.Directory.GetFiles(String.Format("{0}\Products\{1} - WS4\", My.Application.Info.DirectoryPath, ProductCode), String.Format("p{0}_v*.xha", ProductCode), IO.SearchOption.TopDirectoryOnly)
 
