@@ -499,6 +499,7 @@ Public Class frmISDE_R1
                     If comboPorts.Text = comPort.PortName AndAlso comPort.IsOpen Then
                         '' do nothing
                     Else
+                        If comPort.IsOpen Then comPort.Close()
                         comPort.PortName = comboPorts.Text
                         comPort.Open()
                     End If

@@ -44,6 +44,7 @@ Public Class frmMTPX_RS_MF
             btnUpdate.Text = "Cancel"
             Try
                 If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
+                    If comPort.IsOpen Then comPort.Close()
                     comPort.PortName = comboPorts.Text
                     comPort.Open()
                 End If
