@@ -885,7 +885,7 @@ Public Class frmISDE_R1
             Dim endDescriptionLine As Integer = Array.FindIndex(templateContent, Function(s) s = "<Description End>")
             If startDescriptionLine < endDescriptionLine Then
                 For line = startDescriptionLine To endDescriptionLine - 1
-                    TextBoxTemplateDesc.AppendText(templateContent(line) & vbLf)
+                    TextBoxTemplateDesc.AppendText(templateContent(line) & vbNewLine)
                 Next
             End If
 
@@ -952,7 +952,9 @@ Public Class frmISDE_R1
 
             ' The Templates folder is not created here. If it is absent, CreateText throws and the
             ' handler reports the exception.
-            Dim path As String = $"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Templates\{InputBox("Enter template name")}.template"
+            Dim templateName As String = InputBox("Enter template name")
+            If templateName.Length = 0 Then Exit Sub
+            Dim path As String = $"{My.Application.Info.DirectoryPath}\Products\{ProductCode}\Templates\{templateName}.template"
 
             If IO.File.Exists(path) Then
                 MsgBox("Template with the same name already exists!")

@@ -124,7 +124,7 @@ Partial Public Class frmOSDP_Demo
             Dim DescriptionIndexEnd = Array.FindIndex(FW, Function(s) s = "<Description End>")
             If DescriptionIndexStart < DescriptionIndexEnd Then
                 For i As Integer = DescriptionIndexStart To DescriptionIndexEnd - 1
-                    TextBoxTemplateDesc.AppendText(FW(i) & vbLf)
+                    TextBoxTemplateDesc.AppendText(FW(i) & vbNewLine)
                 Next i
             End If
             MsgBox("Template is loaded.")
@@ -140,7 +140,9 @@ Partial Public Class frmOSDP_Demo
                 Exit Sub
             End If
             If MsgBox(String.Format("Overwrite template {0}?", ComboBoxTemplates.Text), MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
-            Dim fileName As String = My.Application.Info.DirectoryPath & "\Products\" & rowSelectedDevice("ProductCode").ToString & "\Templates\" & InputBox("Enter template name") & ".template"
+            Dim templateName As String = InputBox("Enter template name")
+            If templateName.Length = 0 Then Exit Sub
+            Dim fileName As String = My.Application.Info.DirectoryPath & "\Products\" & rowSelectedDevice("ProductCode").ToString & "\Templates\" & templateName & ".template"
             ' File layout: each value sits on its own line between an opening and an "End" marker.
             ' The settings are one comma-separated line of 1024 decimal byte values.
             Dim f As New List(Of String) From {"<Template Version>", "1", "<Template Version End>", "<Device Product Code>", rowSelectedDevice("ProductCode").ToString, "<Device Product Code End>", "<Description>", TextBoxTemplateDesc.Text, "<Description End>", "<Settings>"}
@@ -176,7 +178,9 @@ Partial Public Class frmOSDP_Demo
                         Exit Sub
                 End Select
             End If
-            Dim fileName As String = My.Application.Info.DirectoryPath & "\Products\" & rowSelectedDevice("ProductCode").ToString & "\Templates\" & InputBox("Enter template name") & ".template"
+            Dim templateName As String = InputBox("Enter template name")
+            If templateName.Length = 0 Then Exit Sub
+            Dim fileName As String = My.Application.Info.DirectoryPath & "\Products\" & rowSelectedDevice("ProductCode").ToString & "\Templates\" & templateName & ".template"
             ' A new template never replaces an existing file.
             If IO.File.Exists(fileName) Then
                 MsgBox("Template with the same name already exists!")

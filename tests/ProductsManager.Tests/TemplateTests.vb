@@ -69,7 +69,7 @@ Public Class TemplateTests
                        Assert.Equal(3, w.ComboBoxDeviceAddress.SelectedItem)
                        Assert.Equal(6, w.ComboBoxComSpeedIndex.SelectedIndex)
                        Assert.Equal(CByte(10), CType(w.ComboBoxComSpeedParameters.SelectedItem, KeyValuePair(Of String, Byte)).Value)
-                       Assert.Equal("Door 1" & vbLf, w.TextBoxTemplateDesc.Text)
+                       Assert.Equal("Door 1" & vbNewLine, w.TextBoxTemplateDesc.Text)
 
                        w.ComboBoxComSpeedIndex.SelectedIndex = 8
                        Answer(UI.Click("Yes"), UI.Click("OK"))
@@ -158,7 +158,7 @@ Public Class TemplateTests
                        w.btnLoadTemplate.PerformClick()
                        Assert.Equal(17, w.ComboBoxRedLevel.SelectedIndex)
                        Assert.True(w.CheckBoxMifare.Checked)
-                       Assert.Equal("Lobby" & vbLf, w.TextBoxTemplateDesc.Text)
+                       Assert.Equal("Lobby" & vbNewLine, w.TextBoxTemplateDesc.Text)
 
                        ' Save asks for the name to save under.
                        w.ComboBoxRedLevel.SelectedIndex = 42
