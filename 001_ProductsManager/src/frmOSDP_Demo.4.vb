@@ -68,8 +68,10 @@ Partial Public Class frmOSDP_Demo
                     End If
                 ElseIf comPort.BytesToRead > 0 Then
                     MsgBox(String.Format("Incoplete response from device, received {0} bytes for block {1}", comPort.BytesToRead, i))
+                    Exit Sub
                 Else
                     MsgBox(String.Format("No response from device for block {0}", i))
+                    Exit Sub
                 End If
                 'podaci
                 tmrFirmwareUpdate.Enabled = True
@@ -84,12 +86,14 @@ Partial Public Class frmOSDP_Demo
                     Dim SendData = data.ToList
                     If (responseCRC <> BitConverter.ToUInt16(fnCRC(SendData, 1, 39), 0)) Then
                         MsgBox(String.Format("CRC error, block {0}", i))
+                        Exit Sub
                     End If
                     ' Block i lands at offset i*32. For example, block 2 fills 64 to 95, the
                     ' Wiegand group that DisplaySetting reads.
                     System.Buffer.BlockCopy(data, 8, Buffer, i * (32), 32)
                 Else
                     MsgBox(String.Format("Incoplete response from device, received {0} bytes for block {1}", comPort.BytesToRead + 11, i))
+                    Exit Sub
                 End If
                 'kraj while petlje
                 i += 1
