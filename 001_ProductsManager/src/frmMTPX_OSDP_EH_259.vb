@@ -356,9 +356,9 @@ Public Class frmMTPX_OSDP_EH_259
                     allread(8) = ComboBoxEM400.SelectedIndex     'HID
                     allread(32) = ComboBoxOSDPSpeed.SelectedIndex
                     allread(33) = ComboBoxOSDPAddress.SelectedIndex
-                    ' Like's * matches any run of characters, so any text with two hyphens passes.
-                    ' A part that is not hex makes Convert.ToByte throw into the Catch.
-                    If Not txtVendorID.Text Like "**-**-**" Then
+                    ' Like's * matches any run of characters, so the pattern only asks for two
+                    ' hyphens. Each part must also parse as hex, or the default is used.
+                    If Not (txtVendorID.Text Like "**-**-**" AndAlso IsHexByteParts(Split(txtVendorID.Text, "-"))) Then
                         txtVendorID.Text = "E4-1E-0A"
                         MessageBox.Show($"{lblVendorID.Text} value is incorrect! Default value will be used (E4-1E-0A)")
                     End If
