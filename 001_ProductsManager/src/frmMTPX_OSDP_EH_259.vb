@@ -290,6 +290,7 @@ Public Class frmMTPX_OSDP_EH_259
         UpdateConfig()
         btnSendConfig.Text = buttonConfigtext
         btnSendConfig.Enabled = True
+        btnUpdate.Enabled = True
         Cursor = Cursors.Default
     End Sub
 
@@ -301,6 +302,7 @@ Public Class frmMTPX_OSDP_EH_259
         Cursor = Cursors.WaitCursor
         OtkaziUpdate = False
         btnSendConfig.Text = "Cancel"
+        btnUpdate.Enabled = False
         Try
             If comboPorts.Text <> comPort.PortName OrElse Not comPort.IsOpen Then
                 If comPort.IsOpen Then comPort.Close()
