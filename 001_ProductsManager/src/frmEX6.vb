@@ -165,6 +165,7 @@ Public Class frmEX6
                         Exit Sub
                     End If
                 Next BrojPokusaja
+                MsgBox("Update failed!" & vbNewLine & "No response from device.")
 
             Catch ex As Exception
                 MsgBox(Now.TimeOfDay.ToString & " " & Reflection.MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)

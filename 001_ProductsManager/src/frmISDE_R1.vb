@@ -271,7 +271,7 @@ Public Class frmISDE_R1
 
                 ' This is up to 201 polls, each waiting 100 ms for an 11-byte reply, so about 20 s
                 ' plus frame time. The bar counts down from 200. If no poll gets a reply, the loop
-                ' ends silently and the code after the Try closes the port.
+                ' ends with a failure message and the code after the Try closes the port.
                 tmrFirmwareUpdate.Interval = 100
                 ProgressBar1.Maximum = 200
                 For idx = 0 To 200
@@ -458,6 +458,7 @@ Public Class frmISDE_R1
                         Exit Sub
                     End If
                 Next idx
+                MsgBox("Update failed!" & vbNewLine & "No response from device.")
             Catch ex As Exception
                 MsgBox(DateAndTime.Now.TimeOfDay.ToString & " " & System.Reflection.MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
             End Try

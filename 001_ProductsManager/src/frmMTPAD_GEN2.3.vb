@@ -276,6 +276,7 @@ Partial Public Class frmMTPAD_GEN2
                         Exit Sub
                     End If
                 Next
+                MsgBox("Update failed!" & vbCrLf & "No response from device.")
             Catch ex As Exception
                 MsgBox(DateAndTime.Now.TimeOfDay.ToString & " " & System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
             End Try

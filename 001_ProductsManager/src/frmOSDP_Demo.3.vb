@@ -201,13 +201,14 @@ Partial Public Class frmOSDP_Demo
                     End If
 
                 Next
+                MsgBox("Update failed!" & vbCrLf & "No response from device.")
 
             Catch ex As Exception
                 MsgBox(Now.TimeOfDay.ToString() + " " + System.Reflection.MethodBase.GetCurrentMethod().Name + ", Exception: ," + ex.Message)
             End Try
 
-            ' This is reached when all attempts pass without a reply, or after an exception. The
-            ' button is reset without a result message.
+            ' This is reached when all attempts pass without a reply, or after an exception. Both
+            ' have shown their message, and the button is reset.
             btnUpdate.Text = "Update firmware"
             Me.Cursor = Cursors.Default
 

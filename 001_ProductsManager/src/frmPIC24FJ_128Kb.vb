@@ -156,6 +156,7 @@ Public Class frmPIC24FJ_128Kb
                         End If
                     End If
                 Next
+                MsgBox("Update failed!" & vbCrLf & "No response from device.")
             Catch ex As Exception
                 MsgBox(Now.TimeOfDay.ToString & " " & System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
             End Try

@@ -164,6 +164,7 @@ Public Class frmPIC24FJ_128Kb_xhc
                         Exit Sub
                     End If
                 Next
+                MsgBox("Update failed!" & vbNewLine & "No response from device.")
             Catch ex As Exception
                 MsgBox($"{Now.TimeOfDay} {System.Reflection.MethodBase.GetCurrentMethod().Name}, Exception: ,{ex.Message}")
             End Try

@@ -134,6 +134,7 @@ Public Class frmRB0408
                         Exit Sub
                     End If
                 Next
+                MsgBox("Update failed!" & vbNewLine & "No response from device.")
             Catch ex As Exception
                 MsgBox(Now.TimeOfDay.ToString & " " & MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
             End Try
