@@ -376,7 +376,7 @@ Partial Public Class frmMTPAD_GEN2
             Loop While tmrFirmwareUpdate.Enabled AndAlso comPort.BytesToRead <= 10
             tmrFirmwareUpdate.Enabled = False
             ' The reply is read as 11 bytes: status at 7, detail at 8 and the CRC at 9-10.
-            If comPort.BytesToRead >= 10 Then
+            If comPort.BytesToRead > 10 Then
                 Dim Buffer(10) As Byte
                 comPort.Read(Buffer, 0, 11)
 
@@ -467,7 +467,7 @@ Partial Public Class frmMTPAD_GEN2
                 My.Application.DoEvents()
             Loop While tmrFirmwareUpdate.Enabled AndAlso comPort.BytesToRead <= 10
             tmrFirmwareUpdate.Enabled = False
-            If comPort.BytesToRead >= 10 Then
+            If comPort.BytesToRead > 10 Then
                 Dim Buffer(10) As Byte
                 comPort.Read(Buffer, 0, 11)
 
