@@ -125,9 +125,9 @@ Public Class frmISDE_R1
             If m.Msg = WM_DEVICECHANGE Then
                 If (m.WParam.ToInt32 = DBT_DEVICEARRIVAL) Then
                     comboPorts_DropDown(Nothing, Nothing)
-                    ' FindString is a prefix match. Because the list is sorted, an exact name such
-                    ' as COM1 comes before COM10.
-                    Dim portNmbr As Integer = comboPorts.FindString(comPort.PortName)
+                    ' FindStringExact matches the whole name, so COM10 is not taken for a missing
+                    ' COM1.
+                    Dim portNmbr As Integer = comboPorts.FindStringExact(comPort.PortName)
                     If portNmbr > -1 Then
                         comboPorts.SelectedIndex = portNmbr
                     End If
