@@ -42,6 +42,10 @@ Public Class Gen2Tests
                        g.ButtonTemplateNew.PerformClick()
                        Assert.False(IO.File.Exists(file))
                        g.txtTemplateDesc.Text = "Front door"
+                       ' A cancelled name prompt saves nothing.
+                       UI.Answer(UI.Click("Cancel"))
+                       g.ButtonTemplateNew.PerformClick()
+                       Assert.False(IO.File.Exists(Path.Combine(Path.GetDirectoryName(file), ".template")))
                        g.ComboBoxOSDPAddress.SelectedIndex = 7
                        UI.Answer(UI.Type("h5 template"), UI.Click("OK"), UI.Type("h5 template"), UI.Click("OK"))
                        g.ButtonTemplateNew.PerformClick()
@@ -67,7 +71,7 @@ Public Class Gen2Tests
                        Assert.False(IO.File.Exists(file))
                        Assert.DoesNotContain("h5 template", g.ComboBoxTemplates.Items.Cast(Of Object).Select(Function(x) x.ToString))
                        g.ButtonDeleteTemplate.PerformClick()
-                       Assert.Equal({"Do you want to add template description?",
+                       Assert.Equal({"Do you want to add template description?", "Enter template name",
                                      "Template is saved.", "Template with the same name already exists!",
                                      "Overwrite template h5 template?", "Template is saved.", "Template is loaded.",
                                      "Delete template h5 template?", "Template is deleted.", "Select template!"}, Texts())
@@ -100,13 +104,15 @@ Public Class Gen2Tests
                                d.btnSave.PerformClick()
                                d.txtApplicationID.Text = "000000"
                                d.btnSave.PerformClick()
+                               d.txtApplicationID.Text = "A1B2G3"
+                               d.btnSave.PerformClick()
                                d.txtApplicationID.Text = "A1B2C3"
                                d.txtApplicationKey.Text = "12"
                                d.btnSave.PerformClick()
                                d.txtApplicationKey.Text = New String("5"c, 32)
                                d.btnSave.PerformClick()
                            End Sub
-                       UI.Answer(Later(fill), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"))
+                       UI.Answer(Later(fill), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"))
                        g.btnSaveNewEncryptionParameters.PerformClick()
                        Assert.Equal(New String() {}, outside)
                        Assert.Equal("h5 key", g.ComboEncryptions.Text)
@@ -129,7 +135,7 @@ Public Class Gen2Tests
                        Assert.False(File.Exists(EncryptionFile("h5 key")))
                        Assert.DoesNotContain("h5 key", g.ComboEncryptions.Items.Cast(Of Object).Select(Function(x) x.ToString))
                        Assert.Equal({"Enter Encryption name.", "Custom Master key length is not 32 chars!", "Application ID is empty!",
-                                     "Application ID cannot be 0!", "Application key length is not 32 chars!", "Encryption h5 key is saved.",
+                                     "Application ID cannot be 0!", "Application ID must be a hexadecimal number (0-9 and A to F)!", "Application key length is not 32 chars!", "Encryption h5 key is saved.",
                                      "Encryption with the same name already exists.",
                                      $"Delete encryption h5 key?{vbNewLine}{vbNewLine}This operation cannot be undone!"}, Texts())
                    Finally

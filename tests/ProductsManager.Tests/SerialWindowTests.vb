@@ -26,12 +26,12 @@ Public Class SerialWindowTests
     End Function
 
     ''' <summary>Opens the port list (which fills it) and picks the stand-in's port.</summary>
-    Private Shared Sub PickPort(window As Form)
+    Private Shared Sub PickPort(window As Form, Optional name As String = Port)
         Dim ports = Find(Of ComboBox)(window, "comboPorts")
         ports.DroppedDown = True
         ports.DroppedDown = False
-        ports.SelectedItem = Port
-        Assert.Equal(Port, ports.Text)
+        ports.SelectedItem = name
+        Assert.Equal(name, ports.Text)
     End Sub
 
     ''' <summary>Brings the tab page that holds the control to the front, as a click on its tab does.</summary>
@@ -217,6 +217,7 @@ Public Class SerialWindowTests
             Using dev = StartDevice(79, "osdp")
                 UI.Run(Sub()
                            Dim window = CType(OpenProduct(79), frmOSDP_Demo)
+                           Assert.DoesNotContain(window.tabConfiguration, window.TabControl1.TabPages.Cast(Of TabPage))
                            PickPort(window)
                            window.comboFirmware.SelectedItem = Version
                            UI.Answer(UI.Click("OK"))
@@ -264,6 +265,34 @@ Public Class SerialWindowTests
                 Dim log = Frames(dev).Where(Function(l) l <> "get-info").ToArray
                 Assert.Equal({"FFFFFFFF", "FFFFFFFF", "FFFFFFFF", "FFFFFFFF", "00004000", "00004020"}.Select(Function(a, k) $"flash-write block={k} address={a} bytes=64").
                              Concat(Enumerable.Range(0, 4).Select(Function(b) $"config-write block={b}")), log)
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A second update on another port, with an image that ends in a part block: the open port is
+    ''' closed before it takes the new name, and the last block is filled up with zeros.
+    ''' </summary>
+    <Fact>
+    Public Sub MtpxOsdpEhUpdatesAPartLastBlockAgainOnAnotherPort()
+        Dim file = WriteFirmware("25", 25, "xha", 100)
+        Try
+            Using first = StartDevice(25, "eh259"), second As New SerialStandIn("/dev/ttyUSB8", 25, "eh259")
+                UI.Run(Sub()
+                           Dim window = CType(OpenProduct(25), frmMTPX_OSDP_EH_259)
+                           For Each name In {Port, second.Port}
+                               PickPort(window, name)
+                               window.comboFirmware.SelectedItem = Version
+                               UI.Answer(UI.Click("OK"))
+                               Click(window.btnUpdate)
+                           Next
+                           Assert.Equal({"Update finished!", "Update finished!"}, Shown())
+                       End Sub)
+                Dim image = IO.File.ReadAllBytes(file).Concat(New Byte(27) {}).ToArray
+                Assert.Equal(image, first.Kept("firmware.bin"))
+                Assert.Equal(image, second.Kept("firmware.bin"))
             End Using
         Finally
             IO.File.Delete(file)
