@@ -57,7 +57,7 @@ Public Class AboutAndUpdateTests
 
     ''' <summary>Serves update.txt with this version from a temp folder on info.txt's update port while the action runs.</summary>
     Private Shared Sub WithUpdateServer(serverVersion As String, action As Action)
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "h6-update-" & Guid.NewGuid.ToString("N"))
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "update-" & Guid.NewGuid.ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim content = $"<Version>{vbLf}{serverVersion}{vbLf}<History>{vbLf}{serverVersion} Newest change.{vbLf}1.0.0.0 First release.{vbLf}<History end>{vbLf}"
         IO.File.WriteAllText(IO.Path.Combine(folder, "update.txt"), content)

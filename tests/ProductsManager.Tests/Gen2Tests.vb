@@ -32,7 +32,7 @@ Public Class Gen2Tests
 
     <Fact>
     Public Sub TemplatesAreCreatedSavedLoadedAndDeleted()
-        Dim file = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "Products", "11", "Templates", "h5 template.template")
+        Dim file = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "Products", "11", "Templates", "test template.template")
         UI.Run(Sub()
                    Try
                        Dim g = OpenGen2()
@@ -47,34 +47,34 @@ Public Class Gen2Tests
                        g.ButtonTemplateNew.PerformClick()
                        Assert.False(IO.File.Exists(Path.Combine(Path.GetDirectoryName(file), ".template")))
                        g.ComboBoxOSDPAddress.SelectedIndex = 7
-                       UI.Answer(UI.Type("h5 template"), UI.Click("OK"), UI.Type("h5 template"), UI.Click("OK"))
+                       UI.Answer(UI.Type("test template"), UI.Click("OK"), UI.Type("test template"), UI.Click("OK"))
                        g.ButtonTemplateNew.PerformClick()
                        g.ButtonTemplateNew.PerformClick()
                        Assert.True(IO.File.Exists(file))
-                       Assert.Contains("h5 template", g.ComboBoxTemplates.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                       Assert.Contains("test template", g.ComboBoxTemplates.Items.Cast(Of Object).Select(Function(x) x.ToString))
 
-                       g.ComboBoxTemplates.SelectedItem = "h5 template"
+                       g.ComboBoxTemplates.SelectedItem = "test template"
                        g.ComboBoxOSDPAddress.SelectedIndex = 9
                        UI.Answer(UI.Click("Yes"), UI.Click("OK"))
                        g.btnSaveTemplate.PerformClick()
                        g.ComboBoxOSDPAddress.SelectedIndex = 0
                        g.txtTemplateDesc.Clear()
-                       g.ComboBoxTemplates.SelectedItem = "h5 template"
+                       g.ComboBoxTemplates.SelectedItem = "test template"
                        UI.Answer(UI.Click("OK"))
                        g.btnLoadTemplate.PerformClick()
                        Assert.Equal(9, g.ComboBoxOSDPAddress.SelectedIndex)
                        Assert.Equal("Front door", g.txtTemplateDesc.Text.Trim)
 
-                       g.ComboBoxTemplates.SelectedItem = "h5 template"
+                       g.ComboBoxTemplates.SelectedItem = "test template"
                        UI.Answer(UI.Click("Yes"), UI.Click("OK"), UI.Click("OK"))
                        g.ButtonDeleteTemplate.PerformClick()
                        Assert.False(IO.File.Exists(file))
-                       Assert.DoesNotContain("h5 template", g.ComboBoxTemplates.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                       Assert.DoesNotContain("test template", g.ComboBoxTemplates.Items.Cast(Of Object).Select(Function(x) x.ToString))
                        g.ButtonDeleteTemplate.PerformClick()
                        Assert.Equal({"Do you want to add template description?", "Enter template name",
                                      "Template is saved.", "Template with the same name already exists!",
-                                     "Overwrite template h5 template?", "Template is saved.", "Template is loaded.",
-                                     "Delete template h5 template?", "Template is deleted.", "Select template!"}, Texts())
+                                     "Overwrite template test template?", "Template is saved.", "Template is loaded.",
+                                     "Delete template test template?", "Template is deleted.", "Select template!"}, Texts())
                    Finally
                        IO.File.Delete(file)
                    End Try
@@ -95,7 +95,7 @@ Public Class Gen2Tests
                                outside = UI.Descendants(d).Where(Function(c) d.RectangleToClient(c.RectangleToScreen(c.ClientRectangle)).Right > d.ClientSize.Width).
                                    Select(Function(c) c.Name).ToArray
                                d.btnSave.PerformClick()
-                               d.txtName.Text = "h5 key"
+                               d.txtName.Text = "test key"
                                d.rbCustomMasterKey.Checked = True
                                d.txtCustomMasterKey.Text = "1234"
                                d.btnSave.PerformClick()
@@ -115,8 +115,8 @@ Public Class Gen2Tests
                        UI.Answer(Later(fill), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"), UI.Click("OK"))
                        g.btnSaveNewEncryptionParameters.PerformClick()
                        Assert.Equal(New String() {}, outside)
-                       Assert.Equal("h5 key", g.ComboEncryptions.Text)
-                       Dim saved As New DesfireEncryption(EncryptionFile("h5 key"))
+                       Assert.Equal("test key", g.ComboEncryptions.Text)
+                       Dim saved As New DesfireEncryption(EncryptionFile("test key"))
                        Assert.False(saved.isCorrupted)
                        Assert.False(saved.defaultMasterKey)
                        Assert.Equal({&HA1, &HB2, &HC3}, saved.ApplicationID.Select(Function(b) CInt(b)))
@@ -124,7 +124,7 @@ Public Class Gen2Tests
                        ' The same name again is refused.
                        UI.Answer(Later(Sub(f)
                                      Dim d = DirectCast(f, frmEncryption)
-                                     d.txtName.Text = "h5 key"
+                                     d.txtName.Text = "test key"
                                      d.btnSave.PerformClick()
                                      d.btnCancel.PerformClick()
                                  End Sub), UI.Click("OK"))
@@ -132,14 +132,14 @@ Public Class Gen2Tests
 
                        UI.Answer(UI.Click("Yes"))
                        g.btnDeleteSavedEncryption.PerformClick()
-                       Assert.False(File.Exists(EncryptionFile("h5 key")))
-                       Assert.DoesNotContain("h5 key", g.ComboEncryptions.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                       Assert.False(File.Exists(EncryptionFile("test key")))
+                       Assert.DoesNotContain("test key", g.ComboEncryptions.Items.Cast(Of Object).Select(Function(x) x.ToString))
                        Assert.Equal({"Enter Encryption name.", "Custom Master key length is not 32 chars!", "Application ID is empty!",
-                                     "Application ID cannot be 0!", "Application ID must be a hexadecimal number (0-9 and A to F)!", "Application key length is not 32 chars!", "Encryption h5 key is saved.",
+                                     "Application ID cannot be 0!", "Application ID must be a hexadecimal number (0-9 and A to F)!", "Application key length is not 32 chars!", "Encryption test key is saved.",
                                      "Encryption with the same name already exists.",
-                                     $"Delete encryption h5 key?{vbNewLine}{vbNewLine}This operation cannot be undone!"}, Texts())
+                                     $"Delete encryption test key?{vbNewLine}{vbNewLine}This operation cannot be undone!"}, Texts())
                    Finally
-                       File.Delete(EncryptionFile("h5 key"))
+                       File.Delete(EncryptionFile("test key"))
                    End Try
                End Sub)
     End Sub
@@ -154,16 +154,16 @@ Public Class Gen2Tests
 
     <Fact>
     Public Sub EncryptionIsExportedWithAPasswordAndImportedOnlyWithIt()
-        Dim folder = Path.Combine(Path.GetTempPath, "h5-export-" & Guid.NewGuid.ToString("N"))
+        Dim folder = Path.Combine(Path.GetTempPath, "export-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(folder)
-        Dim exported = Path.Combine(folder, "h5 moved.encx")
+        Dim exported = Path.Combine(folder, "test moved.encx")
         UI.Run(Sub()
                    Try
                        Dim g = OpenGen2()
                        g.flpMifareEncryption.Visible = True
                        UI.Answer(Sub(f)
                                      Dim d = DirectCast(f, frmEncryption)
-                                     d.txtName.Text = "h5 source"
+                                     d.txtName.Text = "test source"
                                      d.txtApplicationID.Text = "0A0B0C"
                                      d.btnSave.PerformClick()
                                  End Sub, UI.Click("OK"))
@@ -175,22 +175,22 @@ Public Class Gen2Tests
 
                        UI.Answer(ChooseFile(exported, "Open"), UI.Type("wrong"), UI.Click("OK"))
                        g.btnImportEncryption.PerformClick()
-                       Assert.False(File.Exists(EncryptionFile("h5 moved")))
+                       Assert.False(File.Exists(EncryptionFile("test moved")))
                        UI.Answer(ChooseFile(exported, "Open"), UI.Type("secret"), UI.Click("OK"))
                        g.btnImportEncryption.PerformClick()
-                       Assert.Equal("h5 moved", g.ComboEncryptions.Text)
-                       Dim imported As New DesfireEncryption(EncryptionFile("h5 moved"))
+                       Assert.Equal("test moved", g.ComboEncryptions.Text)
+                       Dim imported As New DesfireEncryption(EncryptionFile("test moved"))
                        Assert.False(imported.isCorrupted)
                        Assert.Equal({10, 11, 12}, imported.ApplicationID.Select(Function(b) CInt(b)))
                        UI.Answer(ChooseFile(exported, "Open"), UI.Click("OK"))
                        g.btnImportEncryption.PerformClick()
 
-                       Assert.Equal({"Encryption h5 source is saved.", "Export OK!",
+                       Assert.Equal({"Encryption test source is saved.", "Export OK!",
                                      $"Import failed.{vbNewLine}{vbNewLine}Check file password.",
-                                     "Encryption h5 moved Is imported.", "Encryption with the same name already exists!"}, Texts())
+                                     "Encryption test moved Is imported.", "Encryption with the same name already exists!"}, Texts())
                    Finally
-                       File.Delete(EncryptionFile("h5 source"))
-                       File.Delete(EncryptionFile("h5 moved"))
+                       File.Delete(EncryptionFile("test source"))
+                       File.Delete(EncryptionFile("test moved"))
                        Directory.Delete(folder, True)
                    End Try
                End Sub)

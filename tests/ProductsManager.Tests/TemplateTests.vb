@@ -41,7 +41,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub IsdeR1TemplateIsCreatedLoadedSavedAndDeleted()
-        Dim name = "h6-" & Guid.NewGuid.ToString("N")
+        Dim name = "template-" & Guid.NewGuid.ToString("N")
         Dim file = TemplateFile(10, name)
         UI.Run(Sub()
                    Try
@@ -91,7 +91,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub IsdeR1TemplateButtonsGuardTheirInput()
-        Dim name = "h6-" & Guid.NewGuid.ToString("N")
+        Dim name = "template-" & Guid.NewGuid.ToString("N")
         Dim file = TemplateFile(10, name)
         UI.Run(Sub()
                    Try
@@ -133,7 +133,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub OsdpDemoTemplateIsCreatedLoadedSavedAndDeleted()
-        Dim name = "h6-" & Guid.NewGuid.ToString("N")
+        Dim name = "template-" & Guid.NewGuid.ToString("N")
         Dim file = TemplateFile(78, name)
         UI.Run(Sub()
                    Try
