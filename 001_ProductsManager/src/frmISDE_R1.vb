@@ -398,9 +398,6 @@ Public Class frmISDE_R1
                             ' whole blocks.
                             Do
                                 My.Application.DoEvents()
-
-                                Dim BytesToread As Integer = comPort.BytesToRead
-
                             Loop While tmrFirmwareUpdate.Enabled = True AndAlso comPort.BytesToRead < Protocol.SendBlockResponseSize
                             tmrFirmwareUpdate.Enabled = False
 

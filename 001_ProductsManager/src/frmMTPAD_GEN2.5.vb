@@ -224,21 +224,20 @@ Partial Public Class frmMTPAD_GEN2
             Dim form = New frmEncryption
 
             If form.ShowDialog(Me) = DialogResult.OK Then
-                Dim f = form 'alias
-                Dim data = String.Format("DefaultMaster:{1}{0}", vbNewLine, f.rbDefaultMasterKey.Checked)
-                data &= String.Format("CustomMaster:{1}{0}", vbNewLine, f.txtCustomMasterKey.Text)
-                data &= String.Format("AID:{1}{0}", vbNewLine, f.txtApplicationID.Text)
-                data &= String.Format("AKey:{1}{0}", vbNewLine, f.txtApplicationKey.Text)
-                data &= String.Format("FID:{1}{0}", vbNewLine, f.comboFileID.Text)
+                Dim data = String.Format("DefaultMaster:{1}{0}", vbNewLine, form.rbDefaultMasterKey.Checked)
+                data &= String.Format("CustomMaster:{1}{0}", vbNewLine, form.txtCustomMasterKey.Text)
+                data &= String.Format("AID:{1}{0}", vbNewLine, form.txtApplicationID.Text)
+                data &= String.Format("AKey:{1}{0}", vbNewLine, form.txtApplicationKey.Text)
+                data &= String.Format("FID:{1}{0}", vbNewLine, form.comboFileID.Text)
                 data &= CheckText
 
-                File.WriteAllBytes(String.Format("{0}\{1}.{2}", EncryptDir, f.txtName.Text, EncryptExtension),
+                File.WriteAllBytes(String.Format("{0}\{1}.{2}", EncryptDir, form.txtName.Text, EncryptExtension),
                                    EncryptString.EncryptStringToBytes_Aes(data, FileKey, HDDGUID))
 
-                ComboEncryptions.Items.Add(f.txtName.Text)
+                ComboEncryptions.Items.Add(form.txtName.Text)
                 ComboEncryptions.SelectedItem = ComboEncryptions.Items.Item(ComboEncryptions.Items.Count - 1)
                 MessageBox.Show(
-                    String.Format("Encryption {0} is saved.", f.txtName.Text),
+                    String.Format("Encryption {0} is saved.", form.txtName.Text),
                     "New encryption", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
 

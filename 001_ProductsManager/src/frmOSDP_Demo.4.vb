@@ -152,11 +152,10 @@ Partial Public Class frmOSDP_Demo
             Dim f As New List(Of String) From {"<Template Version>", "1", "<Template Version End>", "<Device Product Code>", rowSelectedDevice("ProductCode").ToString, "<Device Product Code End>", "<Description>", TextBoxTemplateDesc.Text, "<Description End>", "<Settings>"}
             f.Add(Join(Array.ConvertAll(makeSettingsArray(), Function(x) x.ToString()), ","))
             f.Add("<Settings End>")
-            Dim FW As List(Of String) = f
             IO.File.Delete(fileName)
             Using sw As IO.StreamWriter = IO.File.CreateText(fileName)
-                For i As Integer = 0 To FW.Count - 1
-                    sw.WriteLine(FW(i))
+                For i As Integer = 0 To f.Count - 1
+                    sw.WriteLine(f(i))
                 Next i
             End Using
             loadTemplates()
@@ -193,10 +192,9 @@ Partial Public Class frmOSDP_Demo
             Dim f As New List(Of String) From {"<Template Version>", "1", "<Template Version End>", "<Device Product Code>", rowSelectedDevice("ProductCode").ToString, "<Device Product Code End>", "<Description>", TextBoxTemplateDesc.Text, "<Description End>", "<Settings>"}
             f.Add(Join(Array.ConvertAll(makeSettingsArray(), Function(x) x.ToString()), ","))
             f.Add("<Settings End>")
-            Dim FW As List(Of String) = f
             Using sw As IO.StreamWriter = IO.File.CreateText(fileName)
-                For i As Integer = 0 To FW.Count - 1
-                    sw.WriteLine(FW(i))
+                For i As Integer = 0 To f.Count - 1
+                    sw.WriteLine(f(i))
                 Next i
             End Using
             loadTemplates()
