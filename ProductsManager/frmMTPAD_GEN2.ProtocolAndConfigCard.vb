@@ -57,9 +57,9 @@ Partial Public Class frmMTPAD_GEN2
             Dim cardID As CardIDDetails = Me.GetCardID(False, False)
             If Not cardID.IsCard Then Return False
             If cardID.MifareType <> DesktopReaderNoBio.ConstantsUSB.MifareTypes.MifareDesfire Then Return False
-            ' The key inputs are hex strings joined in a fixed order: the current password, the
-            ' application ID, the system identifier and this card's ID. A card written earlier can
-            ' only be opened with the same inputs in the same order.
+            ' The key inputs are hex strings joined in a fixed order: 01, this card's ID, the
+            ' application ID, the system identifier and the current password. A card written earlier
+            ' can only be opened with the same inputs in the same order.
             Dim authValues() As Byte = ("01" & cardID.IDString & ApplicationIDString & systemIdentifier & cardPasswordHex).HexStringToByteArray
             Dim seed() As Byte = (cardPasswordHex & ApplicationIDString & cardID.IDString).HexStringToByteArray
             Dim cardKey() As Byte = AESCMAC(seed, seed, authValues)
