@@ -234,8 +234,9 @@ Partial Public Class frmMTPAD_GEN2
 
     ''' <summary>
     ''' The function returns True for anything that should stop retrying: success, cancel, wrong
-    ''' password, wrong product code, or no reply after every attempt. It returns False only on an
-    ''' exception, and the message for that is shown only on the second trial.
+    ''' password, a reply with a bad CRC, wrong product code, or no reply after every attempt. It
+    ''' returns False only on an exception, and the message for that is shown only on the second
+    ''' trial.
     ''' </summary>
     Public Function connectToDevice(trial As Integer) As Boolean
         OtkaziUpdate = False
