@@ -43,6 +43,14 @@ Friend Class SerialStandIn
         Return File.ReadAllBytes(Path.Combine(StateDir, name))
     End Function
 
+    ''' <summary>
+    ''' Signals the device program behind socat: "STOP" and it answers nothing while its port stays
+    ''' open, "CONT" and it goes on.
+    ''' </summary>
+    Friend Sub Signal(name As String)
+        Process.Start("sh", $"-c ""kill -{name} $(cat /proc/{device.Id}/task/{device.Id}/children)""").WaitForExit()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not device.HasExited Then device.Kill()
         device.WaitForExit()

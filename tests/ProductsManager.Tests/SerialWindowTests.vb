@@ -202,11 +202,20 @@ Public Class SerialWindowTests
                        Assert.Equal(100, window.ComboBoxRedLevel.SelectedIndex)
                        Assert.Equal(9, window.ComboBoxOSDPAddress.SelectedIndex)
                        Assert.Equal("Door 7", window.TxtProductName.Text)
+                       Dim log = Frames(dev)
+                       Assert.Equal("connect status=00", log(0))
+                       Assert.Equal(Enumerable.Range(0, 5).Select(Function(b) $"write-block block={b} status=00").Concat({"save status=00"}).
+                                    Concat(Enumerable.Range(0, 5).Select(Function(b) $"read-block block={b} status=00")), log.Skip(1))
+
+                       ' A device that stops answering ends the load at its first block; the window keeps its settings.
+                       dev.Signal("STOP")
+                       window.ComboBoxRedLevel.SelectedIndex = 5
+                       UI.Answer(UI.Click("OK"))
+                       Click(window.ButtonLoadFromDevice)
+                       dev.Signal("CONT")
+                       Assert.Equal({"No response from device for block 0"}, Shown.Skip(2))
+                       Assert.Equal(5, window.ComboBoxRedLevel.SelectedIndex)
                    End Sub)
-            Dim log = Frames(dev)
-            Assert.Equal("connect status=00", log(0))
-            Assert.Equal(Enumerable.Range(0, 5).Select(Function(b) $"write-block block={b} status=00").Concat({"save status=00"}).
-                         Concat(Enumerable.Range(0, 5).Select(Function(b) $"read-block block={b} status=00")), log.Skip(1))
         End Using
     End Sub
 
